@@ -1,0 +1,375 @@
+''' <summary>
+''' EAN-13 drawn with the leading digit left of the bars and the other twelve digits in two blocks
+''' over the bar bottoms. A 2- or 5-digit supplement is appended to the right.
+''' </summary>
+Public Class EAN13b
+    Inherits EAN13
+
+    Overrides Function drawcode()
+        Dim barpattern As String = ""   'the main pattern of bar code
+        Dim font, calffont As Font      'font families for captions and numbers and calculate font
+        Dim tempsize As SizeF       'temp save the size of the character array
+        Dim Z As SizeF    'temp varible
+        Dim Z2 As SizeF                        'temp varible
+        Dim startpoint, endpoint As Point 'point varibles (contains x,y coordinates)
+        Dim sformat As StringFormat       'string format
+        Dim rectf As RectangleF           'rectangle float
+        Dim codecount As Integer          'counter
+        Dim Bcode As Bitmap               'bitmap object to draw
+        Dim graph As Graphics             'the surface to draw
+        Dim graphicstate As Drawing2D.GraphicsState 'graphic state
+        Dim stbarcode As String 'starting barcode pattern
+        Dim csize As Size
+        Dim strsuppcode As String          'supplemental code
+        Dim er As System.Drawing.Rectangle
+        Dim calfactor As Integer           'factor to calculate dpi
+        Dim decodedChar As String  'first char of the code to print
+        Dim decodedCharw As Integer
+        Dim screengraph As Graphics
+        Dim originalheight, originalthickness As Integer
+        Dim supp2 As supp2
+        Dim supp5 As supp5
+        Dim originsize, originsize2 As SizeF
+        Dim ysupp, temps As Integer
+        Dim rectfstarttitle As RectangleF
+        Dim rl As Rectangle
+
+        font = New Font("Courier", 7.5)
+        calffont = New Font(font.Name, font.Size - 0.5)
+
+        decodedChar = ""
+        decodedCharw = 0
+        strsuppcode = ""
+        stbarcode = ""
+
+        'get pattern of the supplemental code
+        If Len(scode) = 2 Then
+            supp2 = New supp2
+            supp2.scode = scode
+            strsuppcode = supp2.getsupppattern
+
+
+        ElseIf Len(scode) = 5 Then
+            supp5 = New supp5
+            supp5.scode = scode
+            strsuppcode = supp5.getsupppattern
+
+        End If
+
+        ' All text is measured on the main form's screen surface and then scaled by bardpi /
+        ' screen DpiX. This makes the sizes match the bitmap resolution set below.
+        screengraph = Graphics.FromHwnd(frmMain.Handle)
+
+        calfactor = screengraph.DpiX
+
+        originalheight = Me.height
+        originalthickness = Me.thickness
+
+        ' Module width is scaled to the print resolution. For example, a screen DpiX of 96, bardpi
+        ' of 300 and thickness 2 give 2 * 300 / 96 = 6.25.
+        Me.thickness *= (frmMain.bardpi / calfactor)
+
+        ' Height is scaled by the same ratio as thickness, so the bar proportions stay the same.
+        ' The original thickness must not be zero.
+        Me.height = (Me.height * Me.thickness) / originalthickness
+
+        barpattern = Me.getpattern
+
+        ' The full pattern includes the supplement, so width and centring account for both.
+        stbarcode = barpattern + strsuppcode
+
+        'we need to calculate the width and height before draw the actual image
+        'so we  need to calculate the size of the characters of the caption
+
+        Z = screengraph.MeasureString(caption, captionfont)
+        Z2 = screengraph.MeasureString(caption2, captionfont)
+
+        Z2.Width = (Z2.Width * frmMain.bardpi) / calfactor
+        Z2.Height = (Z2.Height * frmMain.bardpi) / calfactor
+
+        Z.Width = (Z.Width * frmMain.bardpi) / calfactor
+        Z.Height = (Z.Height * frmMain.bardpi) / calfactor
+
+        'the actuall size of the image will be larger than calculated
+        'so to be sure to draw in bitmap array without cut the draw we need to increase the size
+
+        'varibles for the size of titles on screen
+        originsize = screengraph.MeasureString(title, titlefont)
+        originsize2 = screengraph.MeasureString(title2, titlefont)
+
+        originsize.Width = (originsize.Width * frmMain.bardpi) / calfactor
+        originsize2.Width = (originsize2.Width * frmMain.bardpi) / calfactor
+
+        originsize2.Height = (originsize2.Height * frmMain.bardpi) / calfactor
+        originsize.Height = (originsize.Height * frmMain.bardpi) / calfactor
+        '................................................................................
+
+        tempsize = screengraph.MeasureString(Me.code, font)
+        tempsize.Width = (tempsize.Width * frmMain.bardpi) / calfactor
+        tempsize.Height = (tempsize.Height * frmMain.bardpi) / calfactor
+
+        decodedChar = Mid(Me.code, 1, 1)
+
+        decodedCharw = (screengraph.MeasureString(decodedChar, calffont).Width * frmMain.bardpi) / calfactor
+
+        csize.Height = Me.height
+
+        If Me.captionon Then
+            csize.Height += Z.Height
+            csize.Height += Z2.Height
+
+        End If
+
+        If Me.titleon Then
+            csize.Height += originsize.Height
+            csize.Height += originsize2.Height
+        End If
+
+        ' The base width is one thickness per module. Titles and captions below widen it when they
+        ' are wider, plus 1 pixel of slack.
+        csize.Width = Me.thickness * Len(stbarcode)
+
+        If originsize.Width > csize.Width And Me.titleon Then
+            csize.Width = originsize.Width + 1
+
+        End If
+
+        If originsize2.Width > csize.Width And Me.titleon Then
+            csize.Width = originsize2.Width + 1
+        End If
+
+        If Z.Width > csize.Width And Me.captionon Then
+            csize.Width = Z.Width + 1
+
+        End If
+
+        If Z2.Width > csize.Width And Me.captionon Then
+            csize.Width = Z2.Width + 1
+        End If
+
+        ' ysupp is 9 modules right of the centred bars' left edge, and the leading digit is drawn
+        ' ending there. For example, width 300, 120 modules and thickness 2 give (300 - 240) / 2 +
+        ' 18 = 48.
+        ysupp = (csize.Width - (Len(stbarcode) * thickness)) / 2 + thickness * 9
+
+        ' When the leading digit is wider than that margin, both sides grow by the shortfall. The
+        ' bars then stay centred and ysupp moves to the digit width.
+        If decodedCharw > ysupp Then
+            csize.Width += 2 * (decodedCharw - ysupp)
+            ysupp = decodedCharw
+
+        End If
+
+        csize.Height += tempsize.Height / 2   'we add the size of the first digit over container to not cut when rotate and not fully when without rotation
+
+        Bcode = New Bitmap(csize.Width, csize.Height)
+        ' Setting the resolution makes the bitmap print at bardpi, matching the scaled sizes.
+        Bcode.SetResolution(frmMain.bardpi, frmMain.bardpi)
+
+        graph = Graphics.FromImage(Bcode)
+        graphicstate = graph.Save()
+
+        Dim brush As New SolidBrush(Me.backgroundcolor)    'indicate the background (brush not draw a thing)
+
+        'fill rectangle to draw all entire the main area
+        graph.FillRectangle(brush, 0, 0, csize.Width, csize.Height)
+        rectf = New RectangleF(0, 0, csize.Width, csize.Height)
+
+        sformat = New StringFormat()
+        sformat.Alignment = System.Drawing.StringAlignment.Center
+
+        If Me.titleon Then   'print title
+            If Me.titlealign = "center" Then
+                sformat.Alignment = System.Drawing.StringAlignment.Center
+
+            ElseIf Me.titlealign = "left" Then
+                sformat.Alignment = System.Drawing.StringAlignment.Near
+
+            ElseIf Me.titlealign = "right" Then
+                sformat.Alignment = System.Drawing.StringAlignment.Far
+            End If
+
+            graph.DrawString(Me.title, Me.titlefont, _
+                             New SolidBrush(Me.titlecolor), rectf, sformat)
+
+            ' The second title starts directly below the measured height of the first.
+            rectfstarttitle = New RectangleF(0, originsize.Height, csize.Width, csize.Height - originsize.Height)
+
+            graph.DrawString(Me.title2, Me.titlefont, _
+                   New SolidBrush(Me.titlecolor), rectfstarttitle, sformat)
+        End If
+
+        ' temps becomes the y of the caption and digit row: bar height plus the titles above the
+        ' bars.
+        temps = Me.height
+
+        If Me.captionon Then
+
+            If Me.captionalign = "center" Then
+                sformat.Alignment = System.Drawing.StringAlignment.Center
+
+            ElseIf Me.captionalign = "left" Then
+                sformat.Alignment = System.Drawing.StringAlignment.Near
+
+            ElseIf Me.captionalign = "right" Then
+                sformat.Alignment = System.Drawing.StringAlignment.Far
+            End If
+
+
+            If Me.titleon Then
+                temps += originsize.Height
+                temps += originsize2.Height
+            End If
+
+            ' Captions start half a digit height below the bar bottoms, leaving room for the
+            ' digits that overlap them.
+            temps += (tempsize.Height / 2)
+
+            graph.DrawString(Me.caption, Me.captionfont, _
+               New SolidBrush(Me.captioncolor), New RectangleF(0, temps, csize.Width, csize.Height), sformat)
+
+            ' The second caption sits one measured caption height below the first.
+            graph.DrawString(caption2, Me.captionfont, _
+               New SolidBrush(Me.captioncolor), New RectangleF(0, temps + Z.Height, csize.Width, csize.Height), sformat)
+
+        Else
+
+            If Me.titleon Then
+                temps += originsize.Height
+                temps += originsize2.Height
+            End If
+
+        End If
+
+        ' Both branches leave temps at the bar bottom minus half a digit height, so the digit row
+        ' overlaps the bar ends the same way with or without captions.
+        If Me.captionon Then
+            temps -= tempsize.Height
+        Else
+            temps -= tempsize.Height / 2
+
+        End If
+
+        sformat.Alignment = StringAlignment.Near
+
+        'decodedchar
+        graph.DrawString(decodedChar, calffont, _
+           New SolidBrush(Me.barcolor), (ysupp - decodedCharw), temps + _
+           (tempsize.Height - graph.MeasureString("tempch", calffont).Height), sformat)
+
+        startpoint.X = 0
+
+        ' The bars plus supplement are centred when they are narrower than the image; otherwise
+        ' they start at x = 0.
+        If (Len(stbarcode) * thickness) < csize.Width Then
+            startpoint.X = csize.Width / 2 - Len(stbarcode) * thickness / 2
+        End If
+
+        If Me.titleon Then   'if print header then start the bars below the titles
+            startpoint.Y = originsize.Height  'the height of titles label will be the height of the originalsize
+            startpoint.Y += originsize2.Height  'the height of titles label will be the height of the originalsize
+        End If
+
+        'draw the bars and rectangle to put the characters
+        For codecount = 1 To Len(barpattern)
+
+            If Mid(barpattern, codecount, 1) = 1 Then
+
+
+                'draw a line of pixels at this point
+                'the x coordinate is the actual position if the pixel
+                'the starty is the position where starting the drawing of the line and endy is position to end drawing the line
+
+                endpoint.X = startpoint.X
+                endpoint.Y = startpoint.Y + Me.height
+
+                graph.DrawLine(New Pen(Me.barcolor, Me.thickness), startpoint, endpoint)
+
+            End If
+
+            startpoint.X += thickness
+
+        Next
+
+
+        ' The supplement digits go in a box that starts where the main bars end. The box is 9
+        ' modules narrower than the supplement pattern.
+        Dim rrto As Rectangle
+        rrto = New Rectangle(startpoint.X, _
+          startpoint.Y, (Len(strsuppcode) - 9) * Me.thickness, graph.MeasureString(strsuppcode, font).Height)
+
+
+        sformat.Alignment = StringAlignment.Center
+
+        graph.DrawString(Me.scode, font, New SolidBrush(Me.barcolor), rrto, sformat)
+
+
+        If Len(Me.scode) > 0 Then
+
+            ' Supplement bars start below their digits and end at startpoint.Y + height - text
+            ' height, so their bottoms line up with the main bars.
+            startpoint.Y += graph.MeasureString(Me.scode, font).Height 'barcode of supplement start at this point
+
+
+            'draw the bars and rectangle to put the characters
+            For codecount = 1 To Len(strsuppcode)
+
+                If Mid(strsuppcode, codecount, 1) = 1 Then
+
+
+                    'draw a line of pixels at this point
+                    'the x coordinate is the actual position if the pixel
+                    'the starty is the position where starting the drawing of the line and endy is position to end drawing the line
+
+                    endpoint.X = startpoint.X
+                    endpoint.Y = startpoint.Y + Me.height - graph.MeasureString(Me.scode, font).Height
+                    graph.DrawLine(New Pen(Me.barcolor, Me.thickness), startpoint, endpoint)
+
+                End If
+
+
+                startpoint.X += thickness
+
+            Next
+
+
+        End If
+
+        'drawstring for bloques
+        er = New Rectangle(ysupp + 3 * Me.thickness, temps, Me.thickness * 42, tempsize.Height)
+        rl = New Rectangle(ysupp + 49 * Me.thickness, temps, Me.thickness * 42, tempsize.Height)
+
+
+        sformat.Alignment = StringAlignment.Center
+
+
+        ' The block areas are filled with background first, which cuts the bar ends so the digits
+        ' are readable.
+        graph.FillRectangle(New SolidBrush(backgroundcolor), er)
+        graph.FillRectangle(New SolidBrush(backgroundcolor), rl)
+
+        ' These are digits 2-7 and 8-13; digit 1 is the leading digit drawn earlier.
+        graph.DrawString(Mid(code, 2, 6), font, New SolidBrush(Me.barcolor), er, sformat)
+        graph.DrawString(Mid(code, 8, 6), font, New SolidBrush(Me.barcolor), rl, sformat)
+
+
+
+        'end of bloques
+
+        rotateimage(Bcode, Me.rotation)
+
+        'restore original height and thickness
+        Me.height = originalheight
+        Me.thickness = originalthickness
+
+        'resize image by a specified height and width in frmmain form
+        If frmMain.chkresize Then
+            ' Resizing returns a new bitmap that replaces the rotated one.
+            Bcode = frmMain.resizebmp(frmMain.resizew, frmMain.resizeh, Bcode)
+        End If
+
+        Return Bcode
+
+    End Function
+
+End Class

@@ -1,0 +1,60 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents comboboxType As System.Windows.Forms.ComboBox
+    Friend WithEvents txtCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents butCreate As System.Windows.Forms.Button
+    Friend WithEvents txtboxTitle As System.Windows.Forms.TextBox
+    Friend WithEvents chkTitle As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCaption As System.Windows.Forms.CheckBox
+    Friend WithEvents txtboxCaption As System.Windows.Forms.TextBox
+    Friend WithEvents numHeight As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numWidth As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents butSaveAllBmp As System.Windows.Forms.Button
+    Friend WithEvents butPrint As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents comboboxRotation As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents radCapLeft As System.Windows.Forms.RadioButton
+    Friend WithEvents radCapCent As System.Windows.Forms.RadioButton
+    Friend WithEvents radCapRight As System.Windows.Forms.RadioButton
+    Friend WithEvents radTitLeft As System.Windows.Forms.RadioButton
+    Friend WithEvents radTitCent As System.Windows.Forms.RadioButton
+    Friend WithEvents radTitRight As System.Windows.Forms.RadioButton
+    Friend WithEvents butSaveBmp As System.Windows.Forms.Button
+    Friend WithEvents butOpenFile As System.Windows.Forms.Button
+    Friend WithEvents butTitleFont As System.Windows.Forms.Button
+    Friend WithEvents butCapFont As System.Windows.Forms.Button
+    Friend WithEvents grpTitle As System.Windows.Forms.GroupBox
+    Friend WithEvents grpCaption As System.Windows.Forms.GroupBox
+    Friend WithEvents fontTitle As System.Windows.Forms.FontDialog
+    Friend WithEvents fontCaption As System.Windows.Forms.FontDialog
+    Friend WithEvents butDelete As System.Windows.Forms.Button
+    Friend WithEvents saveFile As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents butSaveFile As System.Windows.Forms.Button
+    Friend WithEvents openFile As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents saveBmp As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents saveAllBmp As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents colorChooser As System.Windows.Forms.ColorDialog
+    Friend WithEvents picBack As System.Windows.Forms.PictureBox
+    Friend WithEvents picBar As System.Windows.Forms.PictureBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CopyToClipboardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkxlHead As System.Windows.Forms.CheckBox
+    Friend WithEvents txtxlcol As System.Windows.Forms.TextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents chkChkDig As System.Windows.Forms.CheckBox
+    Friend WithEvents txtsupp As System.Windows.Forms.TextBox
+    Friend WithEvents chkembed As System.Windows.Forms.CheckBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents chkcapcopy As System.Windows.Forms.CheckBox
+
+End Class
