@@ -268,58 +268,7 @@ Public Class Print_Options
 
                                 If k < frmMain.UPClist.Length Then
                                     frmMain.listView1.Items(k).Selected = True
-                                    Select Case frmMain.UPClisttype(k)
-                                        Case "UPC-A"
-                                            b = New upcA
-                                        Case "UPC-E"
-                                            b = New upcE
-                                        Case "UPC-A Style 2"
-                                            b = New upcA2
-                                        Case "UPC-E Style 2"
-                                            b = New upcE2
-                                        Case "EAN13", "JAN13"
-                                            b = New EAN13
-                                        Case "EAN13 Style 2", "JAN13 Style 2"
-                                            b = New EAN13b
-                                        Case "ISBN"
-                                            b = New ISBN
-                                        Case "ISBN Style 2"
-                                            b = New ISBNb
-                                        Case "EAN8"
-                                            b = New EAN8
-                                        Case "EAN8 Style 2"
-                                            b = New EAN8b
-                                        Case "Standard 2 of 5"
-                                            b = New std2of5
-                                        Case "Interleaved 2 of 5"
-                                            b = New int2of5
-                                        Case "MSI"
-                                            b = New MSI
-                                        Case "Code 11"
-                                            b = New code11
-                                        Case "Postnet"
-                                            b = New postnet
-                                        Case "Codabar"
-                                            b = New codabar
-                                        Case "Code 128"
-                                            b = New code128
-                                        Case "Code 128A"
-                                            b = New code128A
-                                        Case "Code 128B"
-                                            b = New code128B
-                                        Case "Code 128C"
-                                            b = New code128C
-                                        Case "Code 39"
-                                            b = New code39
-                                        Case "Code 39 Extended"
-                                            b = New code39ext
-                                        Case "Code 93"
-                                            b = New code93
-                                        Case "Code 93 Extended"
-                                            b = New code93ext
-                                        Case Else
-                                            MsgBox("There has been an error, please try again!")
-                                    End Select
+                                    b = newbarcode(frmMain.UPClisttype(k), b)
                                     ' The barcode settings are read from frmMain's controls as
                                     ' they stand after item k was selected.
                                     b.backgroundcolor = frmMain.bk_color
@@ -486,6 +435,66 @@ Public Class Print_Options
             MessageBox.Show("There was an error printing your barcodes.  Please save your work and restart the program.", ex.Message)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The barcode class of a type name as the list keeps it. An unknown name shows a message and
+    ''' returns b unchanged.
+    ''' </summary>
+    Public Shared Function newbarcode(ByVal type As String, ByVal b As barcode) As barcode
+        Select Case type
+            Case "UPC-A"
+                b = New upcA
+            Case "UPC-E"
+                b = New upcE
+            Case "UPC-A Style 2"
+                b = New upcA2
+            Case "UPC-E Style 2"
+                b = New upcE2
+            Case "EAN13", "JAN13"
+                b = New EAN13
+            Case "EAN13 Style 2", "JAN13 Style 2"
+                b = New EAN13b
+            Case "ISBN"
+                b = New ISBN
+            Case "ISBN Style 2"
+                b = New ISBNb
+            Case "EAN8"
+                b = New EAN8
+            Case "EAN8 Style 2"
+                b = New EAN8b
+            Case "Standard 2 of 5"
+                b = New std2of5
+            Case "Interleaved 2 of 5"
+                b = New int2of5
+            Case "MSI"
+                b = New MSI
+            Case "Code 11"
+                b = New code11
+            Case "Postnet"
+                b = New postnet
+            Case "Codabar"
+                b = New codabar
+            Case "Code 128"
+                b = New code128
+            Case "Code 128A"
+                b = New code128A
+            Case "Code 128B"
+                b = New code128B
+            Case "Code 128C"
+                b = New code128C
+            Case "Code 39"
+                b = New code39
+            Case "Code 39 Extended"
+                b = New code39ext
+            Case "Code 93"
+                b = New code93ext
+            Case "Code 93 Extended"
+                b = New code93ext
+            Case Else
+                MsgBox("There has been an error, please try again!")
+        End Select
+        Return b
+    End Function
 
     ''' <summary>
     ''' Index 0 prints a single barcode and ignores the grid, so the label fields are enabled only

@@ -1,5 +1,18 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -1554,4 +1567,44 @@ Partial Class frmMain
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents ImportFromTextFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents RegisterToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _chkchkdig2 As System.Windows.Forms.CheckBox
+    Friend WithEvents _comboboxtype2 As System.Windows.Forms.ComboBox
+    Friend WithEvents _txtCode2 As System.Windows.Forms.TextBox
+    Friend WithEvents _txtsupp2 As System.Windows.Forms.TextBox
+    Friend WithEvents b_copy As System.Windows.Forms.ToolStripButton
+    Friend WithEvents b_help As System.Windows.Forms.ToolStripButton
+    Friend WithEvents b_options As System.Windows.Forms.ToolStripButton
+    Friend WithEvents b_print As System.Windows.Forms.ToolStripButton
+    Friend WithEvents b_savesall As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents b_savesimage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents butDateC1 As System.Windows.Forms.Button
+    Friend WithEvents butDateC2 As System.Windows.Forms.Button
+    Friend WithEvents butDateT1 As System.Windows.Forms.Button
+    Friend WithEvents butDateT2 As System.Windows.Forms.Button
+    Friend WithEvents butRandom As System.Windows.Forms.Button
+    Friend WithEvents butTC1 As System.Windows.Forms.Button
+    Friend WithEvents butTC2 As System.Windows.Forms.Button
+    Friend WithEvents butTT1 As System.Windows.Forms.Button
+    Friend WithEvents butTT2 As System.Windows.Forms.Button
+    Friend WithEvents grpRandom As System.Windows.Forms.GroupBox
+    Friend WithEvents lblrandnum As System.Windows.Forms.Label
+    Friend WithEvents lblrandqty As System.Windows.Forms.Label
+    Friend WithEvents listView1 As System.Windows.Forms.ListView
+    Friend WithEvents mprint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents msaveall As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents msavebmp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents msavelist As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents numBarQty As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numEditQty As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numRandQty As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numRandToCreate As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtBoxCaption2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtBoxTitle2 As System.Windows.Forms.TextBox
 End Class
