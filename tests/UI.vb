@@ -1,0 +1,50 @@
+''' <summary>
+''' Drives the main window on the test's own thread, where its default instance lives.
+''' </summary>
+Friend Module UI
+
+    ''' <summary>A new, shown main window with the designer's values.</summary>
+    Function fresh() As frmMain
+        Global.UPCGenerator1._5.My.MyProject.Forms.frmMain = Nothing
+        Dim f As frmMain = Global.UPCGenerator1._5.My.MyProject.Forms.frmMain
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Hands each modal form that opens while the test waits in a dialog to act, which must close
+    ''' it; message boxes are closed as they come, and their text kept in messages.
+    ''' </summary>
+    Sub answer(Optional ByVal act As Action(Of Form) = Nothing)
+        messages.Clear()
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   For Each form As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       If Not form.Modal Or Not form.Visible Then Continue For
+                                       If form.GetType().Name = "MessageBoxForm" Or act Is Nothing Then
+                                           messages.Add(String.Join(" ", form.Controls.Cast(Of Control).Select(Function(c) c.Text)) & form.Text)
+                                           form.Close()
+                                       Else
+                                           act(form)
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+    End Sub
+
+    Public messages As New List(Of String)
+
+    ''' <summary>Calls a form's own private event handler, for events a test cannot raise.</summary>
+    Sub raise(ByVal form As Object, ByVal handler As String)
+        form.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Types code, picks type and presses Create.</summary>
+    Sub create(ByVal f As frmMain, ByVal type As String, ByVal code As String, Optional ByVal check As Boolean = False)
+        f.comboboxType.SelectedItem = type
+        f.txtCode.Text = code
+        f.chkChkDig.Checked = check
+        f.butCreate.PerformClick()
+    End Sub
+End Module
