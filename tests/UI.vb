@@ -18,7 +18,8 @@ Friend Module UI
     ''' </summary>
     Sub answer(Optional ByVal act As Action(Of Form) = Nothing)
         messages.Clear()
-        Dim timer As New Timer With {.Interval = 150}
+        If timer IsNot Nothing Then timer.Dispose()
+        timer = New Timer With {.Interval = 150}
         AddHandler timer.Tick, Sub()
                                    For Each form As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                        If Not form.Modal Or Not form.Visible Then Continue For
@@ -34,6 +35,7 @@ Friend Module UI
     End Sub
 
     Public messages As New List(Of String)
+    Private timer As Timer
 
     ''' <summary>Calls a form's own private event handler, for events a test cannot raise.</summary>
     Sub raise(ByVal form As Object, ByVal handler As String)
