@@ -33,6 +33,8 @@ Public Class Print_Options
                 PrintDialog1.Document = prtDoc
                 Dim result As DialogResult = PrintDialog1.ShowDialog()
                 If (result = DialogResult.OK) Then
+                    ' Mono's preview leaves its own controller on the document, which prints nothing.
+                    prtDoc.PrintController = New Drawing.Printing.StandardPrintController
                     prtDoc.Print()
                 End If
 

@@ -14,7 +14,8 @@ Friend Module UI
 
     ''' <summary>
     ''' Hands each modal form that opens while the test waits in a dialog to act, which must close
-    ''' it; message boxes are closed as they come, and their text kept in messages.
+    ''' it; message boxes are closed as they come, and their text (Mono's message box keeps it in
+    ''' msgbox_text) kept in messages.
     ''' </summary>
     Sub answer(Optional ByVal act As Action(Of Form) = Nothing)
         messages.Clear()
@@ -24,7 +25,8 @@ Friend Module UI
                                    For Each form As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                        If Not form.Modal Or Not form.Visible Then Continue For
                                        If form.GetType().Name = "MessageBoxForm" Or act Is Nothing Then
-                                           messages.Add(String.Join(" ", form.Controls.Cast(Of Control).Select(Function(c) c.Text)) & form.Text)
+                                           Dim text As Reflection.FieldInfo = form.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                           messages.Add(If(text Is Nothing, form.Text, text.GetValue(form)))
                                            form.Close()
                                        Else
                                            act(form)
