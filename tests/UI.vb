@@ -3,9 +3,11 @@
 ''' </summary>
 Friend Module UI
 
-    ''' <summary>A new, shown main window with the designer's values.</summary>
+    ''' <summary>A new, shown main window, and new dialogs, with the designer's values.</summary>
     Function fresh() As frmMain
         Global.UPCGenerator1._5.My.MyProject.Forms.frmMain = Nothing
+        Global.UPCGenerator1._5.My.MyProject.Forms.frmdpi = Nothing
+        Global.UPCGenerator1._5.My.MyProject.Forms.frmChooseType = Nothing
         Dim f As frmMain = Global.UPCGenerator1._5.My.MyProject.Forms.frmMain
         f.Show()
         Application.DoEvents()
