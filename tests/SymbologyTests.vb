@@ -5,9 +5,16 @@ Public Class SymbologyTests
         Return Global.UPCGenerator1._5.My.MyProject.Forms.frmMain
     End Function
 
+    ''' <summary>A barcode of type with code, in black on white, 40 high and 1 wide.</summary>
     Private Shared Function make(ByVal type As String, ByVal code As String) As barcode
         Dim b As barcode = Print_Options.newbarcode(type, Nothing)
         b.code = code
+        b.height = 40
+        b.thickness = 1
+        b.barcolor = Color.Black
+        b.backgroundcolor = Color.White
+        b.titlefont = main().t_font
+        b.captionfont = main().c_font
         Return b
     End Function
 
@@ -95,11 +102,6 @@ Public Class SymbologyTests
         main().bardpi = Graphics.FromHwnd(main().Handle).DpiX
         Dim b As barcode = make("UPC-A", "036000291452")
         b.thickness = 2
-        b.height = 40
-        b.barcolor = Color.Black
-        b.backgroundcolor = Color.White
-        b.titlefont = main().t_font
-        b.captionfont = main().c_font
         Dim bm As Bitmap = b.drawcode
         Assert.Equal(2 * 113, bm.Width)
         Assert.Equal(40, bm.Height)
@@ -118,16 +120,7 @@ Public Class SymbologyTests
     <InlineData("JAN13", "4006381333931")>
     <InlineData("Postnet", "123455")>
     Public Sub drawcode_of_the_other_classes_gives_an_image(ByVal type As String, ByVal code As String)
-        Dim b As barcode = make(type, code)
-        b.height = 40
-        b.thickness = 1
-        b.barcolor = Color.Black
-        b.backgroundcolor = Color.White
-        b.titlefont = main().t_font
-        b.captionfont = main().c_font
-        b.titlealign = "center"
-        b.captionalign = "center"
-        Dim bm As Bitmap = b.drawcode
+        Dim bm As Bitmap = make(type, code).drawcode
         Assert.True(bm.Width > 30 And bm.Height >= 40)
     End Sub
 End Class
