@@ -53,12 +53,12 @@ Public Class frmMain
 
     ''' <summary>
     ''' Makes a barcode of type with the inputs' look, adds the check digit when chkdig, shows it
-    ''' and adds it to the list. A code that the type cannot encode adds nothing: False.
+    ''' and adds it to the list. A code that the type cannot encode adds nothing.
     ''' </summary>
-    Friend Function addentry(ByVal type As String, ByVal code As String, ByVal supp As String, ByVal qty As Integer, ByVal chkdig As Boolean) As Boolean
-        If Trim(code) = "" Then Return False
+    Friend Sub addentry(ByVal type As String, ByVal code As String, ByVal supp As String, ByVal qty As Integer, ByVal chkdig As Boolean)
+        If Trim(code) = "" Then Exit Sub
         Dim b As barcode = Print_Options.newbarcode(type, Nothing)
-        If b Is Nothing Then Return False
+        If b Is Nothing Then Exit Sub
         b.code = Trim(code)
         b.scode = If(supptypes.Contains(type), supp, "")
         b.barQty = qty
@@ -66,6 +66,7 @@ Public Class frmMain
         If chkdig Then
             If TypeOf b Is MSI Then CType(b, MSI).getcheck10() Else b.getcheckdigit()
         End If
+        ' Taken before getpattern, which rewrites an ISBN's code.
         code = b.code
         Dim bm As Bitmap
         Try
@@ -73,7 +74,7 @@ Public Class frmMain
             bm = b.drawcode
         Catch ex As Exception
             MsgBox("This code cannot be made into a " & type & " barcode.", MsgBoxStyle.Exclamation, ex.Message)
-            Return False
+            Exit Sub
         End Try
         currentupc = b
         PictureBox1.Image = bm
@@ -82,8 +83,7 @@ Public Class frmMain
         listView1.Items.Add(code).Tag = b
         lstCodes.Items.Add(code)
         enablelist(True)
-        Return True
-    End Function
+    End Sub
 
     ''' <summary>
     ''' Sets the look of b from the inputs, the way Print_Options sets a list entry's.
