@@ -4,41 +4,24 @@ Public Class MSI
 
 
     ''' <summary>
-    ''' Even positions, counted from the left, are summed and doubled, and the digits of that
-    ''' product are added. Then the odd-position digits are added. Example: "1234" gives 2+4 =
-    ''' 6, 6*2 = 12, 1+2 = 3, then 3+1+3 = 7, so the check digit is 3.
+    ''' The Luhn rule: from the rightmost digit, every second digit is doubled, and the digits of
+    ''' the products and the other digits are added. Example: "1234" gives 8 + 3 + 4 + 1 = 16, so
+    ''' the check digit is 4.
     ''' </summary>
     Public Sub getcheck10()
         Dim total2 As Integer
-        Dim total3 As Integer
-        Dim total4 As Integer = 0
         Dim count As Integer
         Dim temp As Integer
         Dim outp As Integer
         Try
-            If code.Length > 1 Then
+            If code.Length > 0 Then
 
-                For count = 2 To code.Length Step 2
-                    total2 = total2 + CDbl(Mid(code, count, 1))
+                For count = 1 To code.Length
+                    temp = CInt(Mid(code, code.Length + 1 - count, 1)) * (1 + count Mod 2)
+                    total2 = total2 + temp \ 10 + temp Mod 10
                 Next
 
-                total3 = total2 * 2
-
-                For count = 1 To CStr(total3).Length
-                    total4 = total4 + CInt(Mid(CStr(total3), count, 1))
-                Next
-
-                temp = total4
-
-                For count = 1 To code.Length Step 2
-                    temp = temp + CInt(Mid(code, count, 1))
-                Next
-
-                outp = 10 - (temp Mod 10)
-                If outp = 10 Then outp = 0
-                code = code & outp
-            ElseIf code.Length = 1 Then
-                outp = 10 - (CInt(code) * 2)
+                outp = (10 - total2 Mod 10) Mod 10
                 code = code & outp
             End If
         Catch ex As Exception
@@ -47,7 +30,7 @@ Public Class MSI
     End Sub
 
     ''' <summary>
-    ''' Weights run 2 to 7 from the rightmost digit, and the seventh digit is weighted 2.
+    ''' Weights run 2 to 7 from the rightmost digit, then start again at 2.
     ''' Example: "123" gives 3*2 + 2*3 + 1*4 = 16, 16 Mod 11 = 5, so the check digit is 6.
     ''' </summary>
     Public Sub getcheck11()
@@ -56,11 +39,7 @@ Public Class MSI
         Dim addon As Integer
         Try
             For count = 1 To code.Length
-                If count Mod 7 = 0 Then
-                    addon = addon + CInt(Mid(code, code.Length + 1 - count, 1)) * 2
-                Else
-                    addon = addon + CInt(Mid(code, code.Length + 1 - count, 1)) * (((count - 1) Mod 7) + 2)
-                End If
+                addon = addon + CInt(Mid(code, code.Length + 1 - count, 1)) * (((count - 1) Mod 6) + 2)
             Next
             total = 11 - addon Mod 11
             If total = 11 Then total = 0

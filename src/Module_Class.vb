@@ -49,9 +49,9 @@ Public Class codabar
                 Case "A", "T"
                     pattern = pattern & "1011001001"
                 Case "B", "N"
-                    pattern = pattern & "1010010011"
-                Case "C", "*"
                     pattern = pattern & "1001001011"
+                Case "C", "*"
+                    pattern = pattern & "1010010011"
                 Case "D", "E"
                     pattern = pattern & "1010011001"
                 ' One unknown character discards the whole pattern instead of skipping it.

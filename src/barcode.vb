@@ -664,18 +664,25 @@ Public Class upcA
 End Class
 Public Class upcE
     Inherits barcode
+    ''' <summary>
+    ''' Only 7 digits get a check digit: that of the UPC-A the code expands to, chosen by the
+    ''' sixth data digit.
+    ''' </summary>
     Public Overrides Sub getcheckdigit()
-        'get the checkdigit
-        Dim loop1, total As Integer
-        loop1 = 0
-        total = 0
-
-        For loop1 = 1 To Len(code) - 1
-            total = total + (CInt(Mid(code, Len(code) + 1 - loop1, 1)) * (1 + (2 * loop1) Mod 2))
-        Next loop1
-
-        'use 10s complement to get final additional digit
-        total = 10 - (total Mod 10)
+        Dim expanded As New upcA
+        If Len(code) <> 7 Then Exit Sub
+        Select Case Mid(code, 7, 1)
+            Case "0", "1", "2"
+                expanded.code = Mid(code, 1, 3) & Mid(code, 7, 1) & "0000" & Mid(code, 4, 3)
+            Case "3"
+                expanded.code = Mid(code, 1, 4) & "00000" & Mid(code, 5, 2)
+            Case "4"
+                expanded.code = Mid(code, 1, 5) & "00000" & Mid(code, 6, 1)
+            Case Else
+                expanded.code = Mid(code, 1, 6) & "0000" & Mid(code, 7, 1)
+        End Select
+        expanded.getcheckdigit()
+        code = code & Mid(expanded.code, 12)
     End Sub
 
     ''' <summary>

@@ -4,8 +4,8 @@ Public Class code11
 
 
     ''' <summary>
-    ''' The C check is the weighted sum Mod 11, so it can be 10, which is appended as two
-    ''' characters.
+    ''' The C check is the weighted sum Mod 11, with weights 1 to 10 from the rightmost
+    ''' character, repeating; a check of 10 is appended as "-".
     ''' </summary>
     Public Overrides Sub getcheckdigit()
         Dim total As Integer = 0
@@ -19,33 +19,29 @@ Public Class code11
 
         For count = 1 To Len(code)
             If Mid(code, Len(code) + 1 - count, 1) = "-" Then
-                total = total + (10 * count)
-            ElseIf ((Len(code) + 1) - count) Mod 10 = 0 Then
-                total = total + (CInt(Mid(code, Len(code) + 1 - count, 1)) * 10)
+                total = total + (10 * ((count - 1) Mod 10 + 1))
             Else
-                total = total + (CInt(Mid(code, Len(code) + 1 - count, 1)) * (count Mod 10))
+                total = total + (CInt(Mid(code, Len(code) + 1 - count, 1)) * ((count - 1) Mod 10 + 1))
             End If
         Next
 
         total = total Mod 11
-        code = code & total
+        code = code & If(total = 10, "-", CStr(total))
 
         ' The K check is added only when code, now including C, is at least as long as
         ' frmdpi.numKChk. This makes the result depend on that form's setting.
         If Len(code) >= frmdpi.numKChk.Value Then
             For count = 1 To Len(code)
                 If Mid(code, Len(code) + 1 - count, 1) = "-" Then
-                    total2 = total2 + (10 * count)
-                ElseIf count Mod 9 = 0 Then
-                    total2 = total2 + (CInt(Mid(code, Len(code) + 1 - count, 1)) * 9)
+                    total2 = total2 + (10 * ((count - 1) Mod 9 + 1))
                 Else
-                    total2 = total2 + (CInt(Mid(code, Len(code) + 1 - count, 1)) * (count Mod 9))
+                    total2 = total2 + (CInt(Mid(code, Len(code) + 1 - count, 1)) * ((count - 1) Mod 9 + 1))
                 End If
             Next
-            ' K is taken Mod 9, so it is always a single digit.
-            total2 = total2 Mod 9
+            ' K weights run 1 to 9 from the right, repeating, and K is taken Mod 11 like C.
+            total2 = total2 Mod 11
 
-            code = code & total2
+            code = code & If(total2 = 10, "-", CStr(total2))
         End If
 
     End Sub

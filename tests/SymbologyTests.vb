@@ -25,7 +25,12 @@ Public Class SymbologyTests
     <InlineData("ISBN", "978030640615", "9780306406157")>
     <InlineData("Standard 2 of 5", "123", "1236")>
     <InlineData("Interleaved 2 of 5", "123", "1236")>
+    <InlineData("UPC-E", "0123456", "01234565")>
+    <InlineData("UPC-E", "0654321", "06543217")>
     <InlineData("Code 11", "123-45", "123-455")>
+    <InlineData("Code 11", "1234567890", "123456789019")>
+    <InlineData("Code 11", "123456789012", "123456789012-8")>
+    <InlineData("Code 11", "987654321098", "98765432109818")>
     <InlineData("Code 128C", "1234", "123482")>
     <InlineData("Code 39", "A1", "A1B")>
     <InlineData("Postnet", "12345", "123455")>
@@ -49,9 +54,17 @@ Public Class SymbologyTests
         Dim m As New MSI With {.code = "1212"}
         m.getcheck10()
         Assert.Equal("12120", m.code)
+        For Each c In {"1234567:12345674", "1234:12344", "7:75"}
+            m.code = c.Split(":")(0)
+            m.getcheck10()
+            Assert.Equal(c.Split(":")(1), m.code)
+        Next
         m.code = "123"
         m.getcheck11()
         Assert.Equal("1236", m.code)
+        m.code = "12345678"
+        m.getcheck11()
+        Assert.Equal("123456785", m.code)
         m.code = "123"
         m.getcheck11then10()
         Assert.Equal("12369", m.code)
@@ -74,6 +87,7 @@ Public Class SymbologyTests
     <InlineData("UPC-A", "036000291452", "00000000010100011010111101010111100011010001101000110101010110110011101001100110101110010011101101100101000000000")>
     <InlineData("EAN13", "4006381333931", "00000000010100011010100111010111101111010001001011001101010100001010000101000010111010010000101100110101000000000")>
     <InlineData("EAN8", "96385074", "0000000001010001011010111101111010110111010101001110111001010001001011100101000000000")>
+    <InlineData("Codabar", "BC", "000000000100100101101010010011000000000")>
     <InlineData("Code 39", "A", "00000000010010110110101101010010110100101101101000000000")>
     <InlineData("Postnet", "123455", "10001100101001100100101010010101")>
     Public Sub getpattern_encodes_the_symbology(ByVal type As String, ByVal code As String, ByVal expected As String)
