@@ -204,12 +204,13 @@ Public Class frmMain
     Private Sub butRandom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butRandom.Click
         Dim n As Integer
         For n = 1 To numRandToCreate.Value
-            addentry(comboboxType.Text, randomcode(comboboxType.Text), txtsupp.Text, numRandQty.Value, chkChkDig.Checked)
+            addentry(comboboxType.Text, randomcode(comboboxType.Text), txtsupp.Text, numRandQty.Value, chkChkDig.Checked Or supptypes.Contains(comboboxType.Text))
         Next
     End Sub
 
     ''' <summary>
-    ''' Random digits as long as type takes them, less the check digit when one will be added.
+    ''' Random digits as long as type takes them, less the check digit when one will be added:
+    ''' always for the types whose symbology includes it.
     ''' </summary>
     Private Function randomcode(ByVal type As String) As String
         Dim n As Integer = 10
@@ -222,7 +223,7 @@ Public Class frmMain
                 n = 13
         End Select
         ' Code 128C's check adds two digits to an even count.
-        If chkChkDig.Checked And type <> "Code 128C" Then n -= 1
+        If (chkChkDig.Checked Or supptypes.Contains(type)) And type <> "Code 128C" Then n -= 1
         randomcode = ""
         For n = n To 1 Step -1
             randomcode &= Int(Rnd() * 10)

@@ -118,14 +118,14 @@ Public Class MainWindowTests
     <Fact>
     Public Sub Random_adds_valid_codes_of_the_type_with_their_quantity()
         Dim f As frmMain = fresh()
-        f.comboboxType.SelectedItem = "EAN13"
-        f.chkChkDig.Checked = True
+        f.comboboxType.SelectedItem = "UPC-A"
+        f.chkChkDig.Checked = False
         f.numRandToCreate.Value = 3
         f.numRandQty.Value = 2
         f.butRandom.PerformClick()
         Assert.Equal(3, f.UPClist.Length)
         For Each code As String In f.UPClist
-            Dim check As New EAN13 With {.code = code.Substring(0, 12)}
+            Dim check As New upcA With {.code = code.Substring(0, 11)}
             check.getcheckdigit()
             Assert.Equal(check.code, code)
         Next
