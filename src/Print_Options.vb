@@ -2,14 +2,13 @@ Public Class Print_Options
 
     Private Sub butPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butPrint.Click
 
-        Dim pr As Drawing.Printing.PrintDocument = New Drawing.Printing.PrintDocument
         Dim po As Drawing.Printing.PageSettings = New Drawing.Printing.PageSettings
 
         ' Nothing is printed unless checkforzero accepts the sizes. When it does not, checkforzero
         ' shows its own message.
         If checkforzero() = 0 Then
 
-            pr.DocumentName = "BarCode"
+            prtDoc.DocumentName = "BarCode"
             ' PaperSize and Margins take hundredths of an inch, so inches are multiplied by 100.
             ' For example, 8.5 by 11 inches becomes 850 by 1100.
             po.PaperSize = New Drawing.Printing.PaperSize("Custom", CDec(txtPgWidth.Text) * 100, CDec(txtPgHeight.Text) * 100)
@@ -606,10 +605,10 @@ Public Class Print_Options
                 sender.Text = "0."
             End If
             If CDec(txtPgHeight.Text) < 0 Or CDec(txtMrgTop.Text) < 0 Or CDec(txtMrgBot.Text) < 0 Or CDec(txtVertSpacing.Text) < 0 Or CDec(txtlblheight.Text) < 0 Or CDec(txtPgWidth.Text) < 0 Or CDec(txtMrgLef.Text) < 0 Or CDec(txtMrgRig.Text) < 0 Or CDec(txtHorizSpacing.Text) < 0 Or CDec(txtlblwidth.Text) < 0 Or CDec(txtrowspace.Text) < 0 Or CDec(txtcolumnspace.Text) < 0 Then
-                If txtPgHeight.Text = sender.Text Then
+                If sender Is txtPgHeight Then
                     'if the page height is negative, calculate the correct value then put it back in the textbox.
                     sender.Text = CDec(txtPgHeight.Text) + CDec(txtMrgTop.Text) + CDec(txtMrgBot.Text) + CDec(txtVertSpacing.Text) * CDec(txtlblheight.Text) + ((CDec(txtVertSpacing.Text) - 1) * CDec(txtrowspace.Text))
-                ElseIf txtPgWidth.Text = sender.Text Then
+                ElseIf sender Is txtPgWidth Then
                     sender.Text = CDec(txtPgWidth.Text) + CDec(txtMrgLef.Text) + CDec(txtMrgRig.Text) + CDec(txtHorizSpacing.Text) * CDec(txtlblwidth.Text) + (CDec(txtHorizSpacing.Text) - 1) * CDec(txtcolumnspace.Text)
                 Else
                     sender.Text = "0"
@@ -625,7 +624,7 @@ Public Class Print_Options
             ' 0.5 - 3 * 2 - 2 * 0 = 4. When it is negative, a page height is raised to the
             ' smallest value that fits and any other field is set to 0.
             If CDec(txtPgHeight.Text) - CDec(txtMrgTop.Text) - CDec(txtMrgBot.Text) - (CDec(txtVertSpacing.Text) * CDec(txtlblheight.Text)) - (CDec(txtVertSpacing.Text) - 1) * CDec(txtrowspace.Text) < 0 Then
-                If txtPgHeight.Text = sender.Text Then
+                If sender Is txtPgHeight Then
                     sender.Text = CDec(txtMrgTop.Text) + CDec(txtMrgBot.Text) + (CDec(txtVertSpacing.Text) * CDec(txtlblheight.Text)) + (CDec(txtVertSpacing.Text) - 1) * CDec(txtrowspace.Text)
                 Else
                     sender.Text = "0"
@@ -638,7 +637,7 @@ Public Class Print_Options
             ' The same rule applies across the page. With the defaults this gives 8.5 - 0.5 - 0.5
             ' - 2 * 3 - 1 * 0 = 1.5.
             If CDec(txtPgWidth.Text) - CDec(txtMrgLef.Text) - CDec(txtMrgRig.Text) - (CDec(txtHorizSpacing.Text) * CDec(txtlblwidth.Text)) - ((CDec(txtHorizSpacing.Text) - 1) * CDec(txtcolumnspace.Text)) < 0 Then
-                If txtPgWidth.Text = sender.Text Then
+                If sender Is txtPgWidth Then
                     sender.Text = CDec(txtMrgLef.Text) + CDec(txtMrgRig.Text) + (CDec(txtHorizSpacing.Text) * CDec(txtlblwidth.Text)) + ((CDec(txtHorizSpacing.Text) - 1) * CDec(txtcolumnspace.Text))
                 Else
                     sender.Text = "0"

@@ -303,7 +303,7 @@ Public Class frmMain
     ''' Asks the type and look of all the codes once, through frmChooseType, then adds each as Create does.
     ''' </summary>
     Private Sub importcodes(ByVal codes As IEnumerable(Of String))
-        If frmChooseType.ShowDialog() <> DialogResult.OK Then Exit Sub
+        If New frmChooseType().ShowDialog() <> DialogResult.OK Then Exit Sub
         For Each code As String In codes
             addentry(comboboxType.Text, code, "", numBarQty.Value, chkChkDig.Checked)
         Next

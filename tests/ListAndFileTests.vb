@@ -69,8 +69,10 @@ Public Class ListAndFileTests
     Public Sub A_text_file_imports_one_code_a_line_as_the_type_chosen()
         Dim f As frmMain = fresh()
         IO.File.WriteAllLines(temp("codes.txt"), {"96385074", "12345670", "", "ABCDEFGH"})
+        Dim types As Integer
         answer(Sub(dialog)
                    Dim choose As frmChooseType = dialog
+                   types = choose.lstChoose.Items.Count
                    choose.lstChoose.SelectedItem = "EAN8"
                    choose.chkchkdig.Checked = False
                    choose.OK_Button.PerformClick()
@@ -79,6 +81,9 @@ Public Class ListAndFileTests
         Assert.Equal({"96385074", "12345670"}, f.UPClist)
         Assert.Equal({"EAN8", "EAN8"}, f.UPClisttype)
         Assert.Single(messages)
+        ' Each import asks through a new dialog, which lists the 18 types once.
+        f.openlist(temp("codes.txt"))
+        Assert.Equal(18, types)
     End Sub
 
     <Fact>

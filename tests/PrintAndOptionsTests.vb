@@ -61,6 +61,31 @@ Public Class PrintAndOptionsTests
         pages(f, Sub(o) height = o.txtlblheight.Text & " " & o.txtPgHeight.Text)
         ' Three rows of 2.5 inches between half-inch margins need an 8.5-inch page.
         Assert.Equal("2.5 8.5", height)
+        ' A margin as long as the page is no page size to rebuild, so it becomes 0.
+        pages(f, Sub(o)
+                     o.nomessageflag = True
+                     o.txtMrgBot.Text = o.txtPgHeight.Text
+                     raise(o, "txtMrgBot_LostFocus")
+                 End Sub)
+        Assert.Equal("0", f._marginBottom)
+    End Sub
+
+    <Fact>
+    Public Sub Print_names_the_document_it_prints()
+        Dim f As frmMain = fresh()
+        create(f, "UPC-A", "036000291452")
+        Dim options As Print_Options = Nothing
+        answer(Sub(dialog)
+                   If options Is Nothing Then
+                       options = dialog
+                       ' Run after this tick, so that the next ticks reach the print dialog.
+                       options.BeginInvoke(Sub() options.butPrint.PerformClick())
+                   ElseIf dialog IsNot options Then
+                       dialog.Close()
+                   End If
+               End Sub)
+        f.mprint.PerformClick()
+        Assert.Equal("BarCode", options.prtDoc.DocumentName)
     End Sub
 
     <Fact>
