@@ -203,16 +203,17 @@ Public Class frmMain
 
     Private Sub butRandom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butRandom.Click
         Dim n As Integer
+        ' The types whose symbology includes the check digit always get it.
+        Dim chkdig As Boolean = chkChkDig.Checked Or supptypes.Contains(comboboxType.Text)
         For n = 1 To numRandToCreate.Value
-            addentry(comboboxType.Text, randomcode(comboboxType.Text), txtsupp.Text, numRandQty.Value, chkChkDig.Checked Or supptypes.Contains(comboboxType.Text))
+            addentry(comboboxType.Text, randomcode(comboboxType.Text, chkdig), txtsupp.Text, numRandQty.Value, chkdig)
         Next
     End Sub
 
     ''' <summary>
-    ''' Random digits as long as type takes them, less the check digit when one will be added:
-    ''' always for the types whose symbology includes it.
+    ''' Random digits as long as type takes them, less the check digit when chkdig will add one.
     ''' </summary>
-    Private Function randomcode(ByVal type As String) As String
+    Private Function randomcode(ByVal type As String, ByVal chkdig As Boolean) As String
         Dim n As Integer = 10
         Select Case type
             Case "UPC-A"
@@ -223,7 +224,7 @@ Public Class frmMain
                 n = 13
         End Select
         ' Code 128C's check adds two digits to an even count.
-        If (chkChkDig.Checked Or supptypes.Contains(type)) And type <> "Code 128C" Then n -= 1
+        If chkdig And type <> "Code 128C" Then n -= 1
         randomcode = ""
         For n = n To 1 Step -1
             randomcode &= Int(Rnd() * 10)
