@@ -327,14 +327,14 @@ Public Class code93ext
     ''' Returns the 0/1 modules for one character. The 43 direct characters give one 9-module
     ''' symbol, and the rest of ASCII 0 to 127 gives two symbols, a shift followed by a letter.
     ''' Anything else gives the text "-1". Only the first character of c is read, and an empty c
-    ''' makes Asc throw.
+    ''' makes AscW throw.
     ''' </summary>
     Function getcharpattern(ByVal c As String) As Object
         Dim tempcode1 As String = ""
 
         ' The getcpattern index chosen for each character must equal the value tabel in
         ' getcheckdigit gives it, or the drawn symbols will not match the check characters.
-        Select Case Asc(c)
+        Select Case AscW(c)
             ' Shift 43 goes with control codes 1 to 26. Shift 44 goes with 0, 27 to 31, ; to ?, @,
             ' [ to `, { to ~ and 127. Shift 45 goes with ! " # & ' ( ) * , and :, and shift 46
             ' with the lower-case letters. In every case the second symbol is a letter index from
@@ -1213,7 +1213,7 @@ Public Class code93ext
                         ' character uses up two weights. The letter on the right takes the current
                         ' weight and the shift to its left takes the next one. Example "a": A
                         ' gives 10*1 and the shift gives 46*2, so 102 Mod 47 = 8 and C is "8".
-                        o += 1
+                        o = o Mod 20 + 1
                         tempstring = tabel2(j, 1)
                         ' The marker from column 1 chooses the shift value 43 to 46, counted at
                         ' the already advanced weight.
@@ -1237,10 +1237,10 @@ Public Class code93ext
 
             ' A character found in neither table adds nothing to the sum but still uses up a
             ' weight.
-            o += 1
+            o = o Mod 20 + 1
         Next
-        ' The sum is kept whole until here, and o is never reset within a pass, so the leftmost
-        ' symbol has the largest weight. Mod 47 brings the index into tabel's rows 0 to 46.
+        ' The sum is kept whole until here. The weights run 1 to 20 from the right and then start
+        ' again at 1. Mod 47 brings the index into tabel's rows 0 to 46.
         result = result Mod 47
 
         ' Values 43 to 46 append Convert.ToChar(193) to (196) rather than a printable character.
@@ -1251,8 +1251,8 @@ Public Class code93ext
         'k
         o = 1
         ' K repeats the C sum over code with C already appended. C therefore takes weight 1 and
-        ' every data symbol moves up one weight. For "ABV" this gives 31*1 + 11*2 + 10*3 = 83, and
-        ' 83 Mod 47 = 36, which appends "-".
+        ' every data symbol moves up one weight; here the weights run 1 to 15 and start again. For
+        ' "ABV" this gives 31*1 + 11*2 + 10*3 = 83, and 83 Mod 47 = 36, which appends "-".
         For i = 1 To Len(code) Step 1
             flag = -1
             j = 0
@@ -1281,7 +1281,7 @@ Public Class code93ext
                             End If
                             k += 1
                         Loop Until k > 46
-                        o += 1
+                        o = o Mod 15 + 1
                         tempstring = tabel2(j, 1)
                         Select Case tempstring
                             Case Is = Convert.ToChar(193).ToString
@@ -1297,7 +1297,7 @@ Public Class code93ext
                     End If
                 Next
             End If
-            o += 1
+            o = o Mod 15 + 1
         Next
         weight = weight Mod 47
 

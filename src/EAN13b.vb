@@ -356,6 +356,8 @@ Public Class EAN13b
 
         'end of bloques
 
+        screengraph.Dispose()
+        graph.Dispose()
         rotateimage(Bcode, Me.rotation)
 
         'restore original height and thickness

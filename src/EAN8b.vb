@@ -124,8 +124,8 @@ Public Class EAN8b
             csize.Height += originsize2.Height
         End If
 
-        ' Here the base width counts only the main pattern, not the supplement modules.
-        csize.Width = Me.thickness * Len(barpattern)
+        ' The base width counts the main pattern and the supplement modules.
+        csize.Width = Me.thickness * Len(stbarcode)
 
         If originsize.Width > csize.Width And Me.titleon Then
             csize.Width = originsize.Width + 1
@@ -342,6 +342,8 @@ Public Class EAN8b
         'end of bloques
 
 
+        screengraph.Dispose()
+        graph.Dispose()
         rotateimage(Bcode, Me.rotation)
 
         'restore original height and thickness

@@ -76,6 +76,7 @@ Public Class MSI
             pattern = pattern & "1001000000000"
         Catch ex As Exception
             MessageBox.Show("There was an error", ex.Message)
+            Return Nothing
         End Try
         Return pattern
     End Function

@@ -87,7 +87,8 @@ Public Class code128C
         ' The start value 105 enters the sum with weight 1, and the digit pairs then take weights
         ' 1, 2, 3 and so on.
         checksum = 105
-        ' An odd trailing digit is never read because pairs start only up to Length-1. Example:
+        ' An odd trailing digit is never read because pairs start only up to Length-1, and
+        ' getpattern refuses such a code. Example:
         ' "1234" gives 105 + 12*1 + 34*2 = 185, 185 Mod 103 = 82, and code becomes "123482".
         For setdigit = 1 To code.Length - 1
             ' The two characters are converted implicitly to Integer, so "05" counts as 5 and a
@@ -103,9 +104,12 @@ Public Class code128C
         ' The remainder 0 to 102 is the check value.
         checkdigit = checksum Mod 103
 
-        ' Pads to exactly two digits so the check value 0 to 102 stays aligned with getpattern's
-        ' pair reading, e.g. 7 is appended as "07".
-        If CStr(checkdigit).Length = 1 Then
+        ' Pads to exactly two digits so the check value stays aligned with getpattern's pair
+        ' reading, e.g. 7 is appended as "07". A check of 100 to 102 has no digit pair and is
+        ' appended as one character, Chr(200) to Chr(202), as code128 writes it.
+        If checkdigit >= 100 Then
+            code &= Chr(checkdigit + 100)
+        ElseIf CStr(checkdigit).Length = 1 Then
             code &= "0" & checkdigit
         Else
             code &= checkdigit
@@ -125,9 +129,10 @@ Public Class code128C
         Try
 
             ' Each pair becomes one 11-module symbol. Example: "123482" gives 9 + 11 + 3*11 + 22 =
-            ' 75 characters.
-            For i = 1 To Len(code) - 1 Step 2
-                sixteenbitletter = Mid(code, i, 2)
+            ' 75 characters. A lone last character is a check of 100 to 102; a lone digit there
+            ' falls outside the table, so an odd number of digits is refused.
+            For i = 1 To Len(code) Step 2
+                sixteenbitletter = If(i = Len(code), Asc(Mid(code, i, 1)) - 100, Mid(code, i, 2))
                 Select Case sixteenbitletter
                     Case 0
                         letterdigit = "bbsbbssbbss"
@@ -361,10 +366,10 @@ Public Class code128C
                 Next
             Next
         Catch ex As Exception
-            ' The second argument is the caption, so ex.Message shows as the window title. After
-            ' this, the stop and quiet zone are still appended to the partial pattern and it is
-            ' returned.
+            ' The second argument is the caption, so ex.Message shows as the window title. The
+            ' partial pattern is then discarded, as for a pair outside the table.
             MessageBox.Show("There was an error creating your Code128C Barcode", ex.Message)
+            Return (Nothing)
         End Try
 
         ' These two appends together form the 13-module stop pattern 1100011101011 followed by

@@ -299,6 +299,9 @@ Public Class barcode
         ' rescaled from curdpi to bardpi.
         graphics1 = Graphics.FromHwnd(frmMain.Handle)
         curdpi = graphics1.DpiX
+        ' The pattern is taken before the scaling, so a code that getpattern cannot encode leaves
+        ' height and thickness as they were.
+        code = getpattern()
         ' Save the originals before scaling, because both values are reassigned below and restored
         ' at the end.
         tmpheight = height
@@ -309,7 +312,6 @@ Public Class barcode
         ' Height grows by the same factor the thickness actually got after rounding, so the bars
         ' keep their proportions. Example: 50 * 6 / 2 = 150.
         height = (height * (thickness)) / tmpthickness
-        code = getpattern()
         encodestr = code + newcode
         measure1 = graphics1.MeasureString(caption, captionfont)
         measure2 = graphics1.MeasureString(caption2, captionfont)
@@ -427,15 +429,15 @@ Public Class barcode
             cursor.X = cursor.X + thickness
         Next loop1
         If Len(scode) > 0 Then
-            ' Add-on bars start lower by the height of the add-on digits in the small font. Their
-            ' bottom still lines up with the main bars.
-            cursor.Y += graphics1.MeasureString(scode, titlefont2).Height
+            ' Add-on bars start lower by the height of the add-on digits in the small font, scaled
+            ' to bardpi. Their bottom still lines up with the main bars.
+            cursor.Y += graphics1.MeasureString(scode, titlefont2).Height * frmMain.bardpi / curdpi
 
 
             For loop1 = 1 To Len(newcode)
                 If Mid(newcode, loop1, 1) = 1 Then
                     endpoint.X = cursor.X
-                    endpoint.Y = cursor.Y + height - graphics1.MeasureString(scode, titlefont2).Height
+                    endpoint.Y = cursor.Y + height - graphics1.MeasureString(scode, titlefont2).Height * frmMain.bardpi / curdpi
                     graphic.drawline(New Pen(barcolor, thickness), cursor, endpoint)
                 End If
                 cursor.X = cursor.X + thickness
@@ -444,6 +446,8 @@ Public Class barcode
 
         End If
         ' RotateFlip changes bitmap1 itself, so the return value is not needed here.
+        graphics1.Dispose()
+        graphic.Dispose()
         rotateimage(bitmap1, rotation)
         ' Restore the caller's values so the next call scales from the originals, not from the
         ' already scaled ones.

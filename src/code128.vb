@@ -137,6 +137,12 @@ Inherits UPCGenerator1._5.barcode
             ' The start value enters the sum unweighted, and each later switch or data symbol is
             ' multiplied by its position.
             Dim checkdigit As Integer = runningdb Mod 103
+            ' A set C check of 100 to 102 has no digit pair, so the code switches to set B for it,
+            ' and the switch counts in the sum as getpattern draws it.
+            If currentset = "C" And checkdigit >= 100 Then
+                currentset = "B"
+                checkdigit = (runningdb + 100 * runningtotal) Mod 103
+            End If
 
             ' The check character is written in the set active after the last character, because
             ' getpattern reads it in that set.
@@ -171,10 +177,10 @@ Inherits UPCGenerator1._5.barcode
 
                     code = code & Chr(checkdigit)
                 Case "C"
-                    ' Set C appends the value as decimal digits, which getpattern reads back as a
-                    ' digit pair. For "1234": 105 + 12*1 + 34*2 = 185, and 185 Mod 103 = 82, so
-                    ' "82" is appended.
-                    code = code & checkdigit
+                    ' Set C appends the value as two decimal digits, which getpattern reads back as
+                    ' a digit pair. For "1234": 105 + 12*1 + 34*2 = 185, and 185 Mod 103 = 82, so
+                    ' "82" is appended; 7 would be "07".
+                    code = code & Format(checkdigit, "00")
             End Select
         Catch ex As Exception
 
@@ -272,7 +278,9 @@ Inherits UPCGenerator1._5.barcode
 
             If preval <> True Then
                 pastset = currentset
-                currentset = findnextcharset(currentset, t)
+                ' A digit just before the check character stays in set A or B, as getcheckdigit
+                ' chose before the check was there to pair it with.
+                If currentset = "C" Or t <> Len(code) - 1 Or Not testSetC(t) Then currentset = findnextcharset(currentset, t)
                 If currentset <> pastset Then
 
 
@@ -284,6 +292,9 @@ Inherits UPCGenerator1._5.barcode
                             tfvalue = 100
                         Case "C"
                             tfvalue = 99
+                        ' A character neither set holds ends the pattern.
+                        Case Else
+                            Return Nothing
                     End Select
 
                     ' Stepping back rereads the same character on the next pass. findnextcharset

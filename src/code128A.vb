@@ -14,8 +14,8 @@ Public Class code128A
 
         Dim alphabet(), vbbars As Integer
 
-        ' Indexes run 0 to 206, so any character whose Asc value falls outside that range throws
-        ' IndexOutOfRangeException rather than returning Nothing.
+        ' Indexes run 0 to 206. A character whose Asc value falls outside that range counts as
+        ' -1, like an unmapped one.
         ReDim alphabet(206)
 
         ' Control characters 0 to 31 take the upper values 64 to 95, as Code 128 set A places them
@@ -250,7 +250,7 @@ Public Class code128A
         For vbbarscounter = 1 To code.Length
             ' The code string is expected to already hold the check character, because this loop
             ' encodes every character of code the same way.
-            vbbars = alphabet(Asc(Mid(code, vbbarscounter, 1)))
+            vbbars = If(Asc(Mid(code, vbbarscounter, 1)) < 0 Or Asc(Mid(code, vbbarscounter, 1)) > 206, -1, alphabet(Asc(Mid(code, vbbarscounter, 1))))
             Select Case vbbars
                 ' Each symbol pattern is 11 modules, written with "b" for bar and "s" for space.
                 Case 0
@@ -727,7 +727,7 @@ Public Class code128A
         ' The sum starts at 103, the start character's value, with weight 1 as Code 128 requires.
         sum = 103
         For charposition = 1 To code.Length
-            char_10 = alphabet(Asc(Mid(code, charposition, 1)))
+            char_10 = If(Asc(Mid(code, charposition, 1)) < 0 Or Asc(Mid(code, charposition, 1)) > 206, -1, alphabet(Asc(Mid(code, charposition, 1))))
             ' A character with no set A value adds nothing, but its position still advances the
             ' weight for later characters. getpattern returns Nothing for such input in any case.
             If Not (char_10 = -1) Then

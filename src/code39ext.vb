@@ -985,8 +985,9 @@ Public Class code39ext
         Return "-1"  'no character?
     End Function
     ''' <summary>
-    ''' Pattern used for a data character. For a character with no row, such as one above 127, it
-    ''' returns an empty string, so getpattern emits only the gap for it.
+    ''' Pattern used for a data character. For a character with no row, such as one above 127 other
+    ''' than the check characters 193 to 196, it returns an empty string, so getpattern emits only the
+    ''' gap for it.
     ''' </summary>
     Function getcharpattern(ByVal c As String)
         Dim i As Integer
@@ -1001,6 +1002,8 @@ Public Class code39ext
                 Return temp
             End If
         Next
+        ' Convert.ToChar(193) to (196) are the check values 39 to 42, drawn as the single symbols.
+        If AscW(c) >= 193 And AscW(c) <= 196 Then temp = encoding2(AscW(c) - 154, 1)
         Return temp
     End Function
     ''' <summary>
@@ -1367,7 +1370,8 @@ Public Class code39ext
         ' 43, "*".
         Sum = Sum Mod 43
         ' The check value is the row index itself: "AB1" gives 10 + 11 + 1 = 22, and row 22 holds
-        ' "M".
-        code = code + encoding2(Sum, 0)
+        ' "M". Values 39 to 42 append Convert.ToChar(193) to (196), because "$", "/", "+" and "%"
+        ' in code are data drawn as two symbols.
+        code = code + If(Sum < 39, encoding2(Sum, 0), Convert.ToChar(Sum + 154).ToString)
     End Sub
 End Class

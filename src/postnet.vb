@@ -139,7 +139,7 @@ Public Class postnet
         End If
         currentPoint.X = 1
         If Len(newpattern) * thickness * 4 < Imgsize.Width Then
-            currentPoint.X = Imgsize.Width / 2 - ((Len(newpattern) * thickness) / 2)
+            currentPoint.X = Imgsize.Width / 2 - ((Len(newpattern) * thickness * 4) / 2)
         End If
 
         currentPoint.Y = 1
@@ -165,6 +165,8 @@ Public Class postnet
             End If
             currentPoint.X = currentPoint.X + thickness * 4
         Next
+        myGraphics.Dispose()
+        myGraph1.Dispose()
         rotateimage(bitBarCode, rotation)
         height = tempheight
         thickness = tempthickness

@@ -156,6 +156,7 @@ Public Class upcA2
         ' The image DPI is set so the computed pixel sizes print at the intended physical size.
         bmp.SetResolution(frmMain.bardpi, frmMain.bardpi)
 
+        g.Dispose()
         g = Graphics.FromImage(bmp)
         saveState = g.Save()
 
@@ -331,6 +332,7 @@ Public Class upcA2
         End If
 
         ' Rotation happens before resizing, so resizew and resizeh apply to the rotated image.
+        g.Dispose()
         rotateimage(bmp, rotation)
 
         ' restore height and width scale

@@ -145,10 +145,10 @@ Public Class upcE2
         ' right edge sits here. Example: width 200 with 60 modules of 3 pixels gives 10 + 27 = 37.
         fromleftshift = CType(((newSize.Width - Len(codewithsupp) * thickness) / 2) + thickness * 9, Integer)
 
-        ' When the digit is wider than the margin, the image grows by the shortfall and the
-        ' digit's right edge moves to fromleft.
+        ' When the digit is wider than the margin, the image grows by twice the shortfall, so the
+        ' centred bars move right by the whole shortfall and the digit's right edge moves to fromleft.
         If fromleft > fromleftshift Then
-            newSize.Width = newSize.Width + (fromleft - fromleftshift)
+            newSize.Width = newSize.Width + 2 * (fromleft - fromleftshift)
             fromleftshift = fromleft
         End If
 
@@ -161,6 +161,7 @@ Public Class upcE2
         ' size.
         bmp.SetResolution(frmMain.bardpi, frmMain.bardpi)
 
+        g.Dispose()
         g = Graphics.FromImage(bmp)
         saveState = g.Save()
 
@@ -317,6 +318,7 @@ Public Class upcE2
 
 
         ' Rotation happens before resizing, so resizew and resizeh apply to the rotated image.
+        g.Dispose()
         rotateimage(bmp, rotation)
 
         ' restore height and width scale

@@ -34,6 +34,11 @@ Public Class SymbologyTests
     <InlineData("Code 128C", "1234", "123482")>
     <InlineData("Code 39", "A1", "A1B")>
     <InlineData("Postnet", "12345", "123455")>
+    <InlineData("Code 93 Extended", "0123456789ABCDEFGHIJK", "0123456789ABCDEFGHIJK-E")>
+    <InlineData("Code 128C", "0049", "0049" & ChrW(200))>
+    <InlineData("Code 128", "5678", "567808")>
+    <InlineData("Code 128", "0049", "0049{")>
+    <InlineData("Code 39 Extended", "9U", "9U" & ChrW(193))>
     Public Sub getcheckdigit_appends_the_symbology_check(ByVal type As String, ByVal code As String, ByVal expected As String)
         Dim b As barcode = make(type, code)
         b.getcheckdigit()
@@ -90,6 +95,7 @@ Public Class SymbologyTests
     <InlineData("Codabar", "BC", "000000000100100101101010010011000000000")>
     <InlineData("Code 39", "A", "00000000010010110110101101010010110100101101101000000000")>
     <InlineData("Postnet", "123455", "10001100101001100100101010010101")>
+    <InlineData("Code 128", "Ab90", "0000000001101000010010100011000101111011101001000011011100101100100111011001100011101011000000000")>
     Public Sub getpattern_encodes_the_symbology(ByVal type As String, ByVal code As String, ByVal expected As String)
         Assert.Equal(expected, make(type, code).getpattern())
     End Sub
@@ -101,6 +107,8 @@ Public Class SymbologyTests
     <InlineData("Code 93 Extended", "ABV-", 75)>
     <InlineData("Code 93", "ABV-", 75)>
     <InlineData("UPC-E", "01234565", 69)>
+    <InlineData("Code 128C", "0049" & ChrW(200), 75)>
+    <InlineData("Code 39 Extended", "9U" & ChrW(193), 82)>
     Public Sub getpattern_has_the_symbology_length(ByVal type As String, ByVal code As String, ByVal length As Integer)
         Assert.Equal(length, Len(make(type, code).getpattern()))
     End Sub
@@ -109,6 +117,13 @@ Public Class SymbologyTests
     Public Sub getpattern_of_a_character_outside_the_set_is_Nothing()
         Assert.Null(make("Codabar", "a1").getpattern())
         Assert.Null(make("Code 128B", vbLf).getpattern())
+        For Each type In {"Code 128A", "Code 128B"}
+            Dim b As barcode = make(type, "A" & ChrW(233))
+            b.getcheckdigit()
+            Assert.Null(b.getpattern())
+        Next
+        answer()
+        Assert.Null(make("Code 128", "A" & ChrW(163) & "B").getpattern())
     End Sub
 
     <Fact>
@@ -123,6 +138,28 @@ Public Class SymbologyTests
         Assert.Equal(Color.Black.ToArgb, bm.GetPixel(18, 20).ToArgb)
         b.rotation = 90
         Assert.Equal(2 * 113, b.drawcode.Height)
+    End Sub
+
+    <Fact>
+    Public Sub drawcode_keeps_the_bars_and_the_supplement_inside_the_image()
+        main().bardpi = Graphics.FromHwnd(main().Handle).DpiX
+        Dim b As barcode = make("EAN8 Style 2", "96385074")
+        Dim plain As Integer = b.drawcode.Width
+        b.scode = "12"
+        Assert.True(b.drawcode.Width >= plain + Len(New supp2 With {.scode = "12"}.getsupppattern))
+        b = make("Postnet", "123455")
+        b.caption = "A caption far wider than the bars of this code"
+        b.captionon = True
+        Dim bm As Bitmap = b.drawcode
+        Dim dark = Enumerable.Range(0, bm.Width).Where(Function(x) bm.GetPixel(x, 5).ToArgb = Color.Black.ToArgb).ToArray()
+        Assert.InRange(dark.First - (bm.Width - 1 - dark.Last), -8, 8)
+        ' A code getpattern cannot encode leaves the sizes unscaled for the next drawing.
+        main().bardpi *= 2
+        b = make("EAN13", "400638133393")
+        Assert.ThrowsAny(Of Exception)(Function() b.drawcode)
+        Assert.Equal(40, b.height)
+        Assert.Equal(1, b.thickness)
+        main().bardpi /= 2
     End Sub
 
     <Theory>
