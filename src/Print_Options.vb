@@ -66,6 +66,7 @@ Public Class Print_Options
                 previewonlyflag = False
             End If
         Catch ex As Exception
+            previewonlyflag = False
             MessageBox.Show(ex.Message)
         End Try
     End Sub
@@ -148,8 +149,8 @@ Public Class Print_Options
         Dim po As Drawing.Printing.PageSettings = New Drawing.Printing.PageSettings
 
         ' The preview draws from the page corner, so the printer's hard margins are taken as zero
-        ' there. For a real print they come from a new PageSettings, whose printer settings are
-        ' those of the default printer.
+        ' there. For a real print they come from the printer chosen for prtDoc in the print
+        ' dialog.
         If previewonlyflag = False Then
             po.PaperSize = New Drawing.Printing.PaperSize("Custom", CDec(txtPgWidth.Text) * 100, CDec(txtPgHeight.Text) * 100)
             po.Margins.Top = CDec(txtMrgTop.Text) * 100
@@ -157,10 +158,10 @@ Public Class Print_Options
             po.Margins.Left = CDec(txtMrgLef.Text) * 100
             po.Margins.Right = CDec(txtMrgRig.Text) * 100
 
-            maxtop = CInt(po.PrinterSettings.DefaultPageSettings.PrintableArea.Top)
-            maxbottom = CInt(po.PrinterSettings.DefaultPageSettings.PrintableArea.Bottom)
-            maxleft = CInt(po.PrinterSettings.DefaultPageSettings.PrintableArea.Left)
-            maxright = CInt(po.PrinterSettings.DefaultPageSettings.PrintableArea.Right)
+            maxtop = CInt(prtDoc.PrinterSettings.DefaultPageSettings.PrintableArea.Top)
+            maxbottom = CInt(prtDoc.PrinterSettings.DefaultPageSettings.PrintableArea.Bottom)
+            maxleft = CInt(prtDoc.PrinterSettings.DefaultPageSettings.PrintableArea.Left)
+            maxright = CInt(prtDoc.PrinterSettings.DefaultPageSettings.PrintableArea.Right)
         Else
 
             maxtop = 0
@@ -353,6 +354,7 @@ Public Class Print_Options
                                         End If
                                         currentBarQty += 1
                                     Next
+                                    bm.Dispose()
                                     ' Move to the next entry only once every copy of this one has
                                     ' been drawn. Otherwise k stays where it is and the next page
                                     ' resumes at currentBarQty.
@@ -756,50 +758,50 @@ Public Class Print_Options
         frmMain._marginTop = txtMrgTop.Text
     End Sub
     ''' <summary>
-    ''' Empty boxes become "0", so the CDec calls that follow do not fail on an empty string. An
-    ''' empty resolution box becomes 96. Always returns 0.
+    ''' Each box keeps only its digits and points, and an empty box becomes "0", so the CDec calls
+    ''' that follow do not fail. An empty resolution box becomes 96. Always returns 0.
     ''' </summary>
     Public Function turnBlanksIntoZero()
         Dim cleantext As String
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(txtMrgTop.Text, "[^.0-9]", "")
-        If txtMrgTop.Text.Length = 0 Then txtMrgTop.Text = "0"
+        txtMrgTop.Text = If(cleantext.Length = 0, "0", cleantext)
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(txtMrgBot.Text, "[^.0-9]", "")
-        If txtMrgBot.Text.Length = 0 Then txtMrgBot.Text = "0"
+        txtMrgBot.Text = If(cleantext.Length = 0, "0", cleantext)
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(txtMrgLef.Text, "[^.0-9]", "")
-        If txtMrgLef.Text.Length = 0 Then txtMrgLef.Text = "0"
+        txtMrgLef.Text = If(cleantext.Length = 0, "0", cleantext)
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(txtMrgRig.Text, "[^.0-9]", "")
-        If txtMrgRig.Text.Length = 0 Then txtMrgRig.Text = "0"
+        txtMrgRig.Text = If(cleantext.Length = 0, "0", cleantext)
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(txtPgWidth.Text, "[^.0-9]", "")
-        If txtPgWidth.Text.Length = 0 Then txtPgWidth.Text = "0"
+        txtPgWidth.Text = If(cleantext.Length = 0, "0", cleantext)
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(txtPgHeight.Text, "[^.0-9]", "")
-        If txtPgHeight.Text.Length = 0 Then txtPgHeight.Text = "0"
+        txtPgHeight.Text = If(cleantext.Length = 0, "0", cleantext)
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(txtlblwidth.Text, "[^.0-9]", "")
-        If txtlblwidth.Text.Length = 0 Then txtlblwidth.Text = "0"
+        txtlblwidth.Text = If(cleantext.Length = 0, "0", cleantext)
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(txtlblheight.Text, "[^.0-9]", "")
-        If txtlblheight.Text.Length = 0 Then txtlblheight.Text = "0"
+        txtlblheight.Text = If(cleantext.Length = 0, "0", cleantext)
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(txtcolumnspace.Text, "[^.0-9]", "")
-        If txtcolumnspace.Text.Length = 0 Then txtcolumnspace.Text = "0"
+        txtcolumnspace.Text = If(cleantext.Length = 0, "0", cleantext)
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(txtHorizSpacing.Text, "[^.0-9]", "")
-        If txtHorizSpacing.Text.Length = 0 Then txtHorizSpacing.Text = "0"
+        txtHorizSpacing.Text = If(cleantext.Length = 0, "0", cleantext)
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(txtrowspace.Text, "[^.0-9]", "")
-        If txtrowspace.Text.Length = 0 Then txtrowspace.Text = "0"
+        txtrowspace.Text = If(cleantext.Length = 0, "0", cleantext)
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(txtVertSpacing.Text, "[^.0-9]", "")
-        If txtVertSpacing.Text.Length = 0 Then txtVertSpacing.Text = "0"
+        txtVertSpacing.Text = If(cleantext.Length = 0, "0", cleantext)
 
         cleantext = System.Text.RegularExpressions.Regex.Replace(TextBox1.Text, "[^.0-9]", "")
-        If TextBox1.Text.Length = 0 Then TextBox1.Text = "96"
+        TextBox1.Text = If(cleantext.Length = 0, "96", cleantext)
 
         Return 0
 

@@ -55,12 +55,12 @@ Public Class frmChooseType
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        FontDialog1.ShowDialog()
+        If FontDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         c_font = FontDialog1.Font
     End Sub
 
     Private Sub picBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picBack.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         picBack.BackColor = ColorDialog1.Color
         frmMain.picBack.BackColor = picBack.BackColor
         
@@ -68,7 +68,7 @@ Public Class frmChooseType
     End Sub
 
     Private Sub picBar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picBar.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         picBar.BackColor = ColorDialog1.Color
         frmMain.picBar.BackColor = picBar.BackColor
     End Sub
@@ -165,7 +165,7 @@ Public Class frmChooseType
         ' The check-digit setting goes the other way, from the main window into this dialog.
         chkchkdig.Checked = frmMain.chkChkDig.Checked
 
-        comboAlign.SelectedItem = "Center"
+        comboAlign.SelectedItem = "center"
         comboRotate.SelectedItem = frmMain.comboboxRotation.SelectedItem
     End Sub
 

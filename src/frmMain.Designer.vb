@@ -923,7 +923,7 @@ Partial Class frmMain
         '
         Me.mexit.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.mexit.Name = "mexit"
-        Me.mexit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.X), System.Windows.Forms.Keys)
+        Me.mexit.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
         Me.mexit.Size = New System.Drawing.Size(200, 22)
         Me.mexit.Text = "Exit"
         '
@@ -961,7 +961,7 @@ Partial Class frmMain
         '
         Me.moptions.Image = CType(resources.GetObject("moptions.Image"), System.Drawing.Image)
         Me.moptions.Name = "moptions"
-        Me.moptions.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
+        Me.moptions.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.T), System.Windows.Forms.Keys)
         Me.moptions.Size = New System.Drawing.Size(212, 22)
         Me.moptions.Text = "Options"
         '

@@ -63,13 +63,14 @@ Public Class frmMain
         b.scode = If(supptypes.Contains(type), supp, "")
         b.barQty = qty
         setstyle(b)
-        If chkdig Then
-            If TypeOf b Is MSI Then CType(b, MSI).getcheck10() Else b.getcheckdigit()
-        End If
-        ' Taken before getpattern, which rewrites an ISBN's code.
-        code = b.code
         Dim bm As Bitmap
         Try
+            ' A check digit routine throws on a character its sum cannot read.
+            If chkdig Then
+                If TypeOf b Is MSI Then CType(b, MSI).getcheck10() Else b.getcheckdigit()
+            End If
+            ' Taken before getpattern, which rewrites an ISBN's code.
+            code = b.code
             If b.getpattern() Is Nothing Then Throw New ArgumentException(code)
             bm = b.drawcode
         Catch ex As Exception

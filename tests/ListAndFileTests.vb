@@ -110,6 +110,10 @@ Public Class ListAndFileTests
         Clipboard.Clear()
         f.b_copy.PerformClick()
         Assert.True(Clipboard.ContainsImage())
+        ' Ctrl+X in the code box cuts its text and leaves the window open.
+        f.txtCode.Focus()
+        f.GetType().GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New Message With {.HWnd = f.txtCode.Handle}, Keys.Control Or Keys.X})
+        Assert.True(f.Visible)
         f.mexit.PerformClick()
         Assert.False(f.Visible)
     End Sub

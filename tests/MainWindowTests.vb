@@ -44,6 +44,8 @@ Public Class MainWindowTests
         Assert.Equal(0, f.listView1.Items.Count)
         Assert.Equal(2, messages.Count)
         Assert.False(f.butDelete.Enabled)
+        create(f, "Code 128C", "12AB", True)
+        Assert.Empty(f.UPClist)
         create(f, "EAN8", "96385074")
         Assert.Single(f.UPClist)
     End Sub
@@ -97,6 +99,13 @@ Public Class MainWindowTests
         f.picBar.BackColor = Color.Red
         Assert.Equal(Color.Red, f.b_color)
         Assert.Equal(Color.Red, f.currentupc.barcolor)
+        ' Colour pickers of the type dialog that are cancelled change nothing.
+        Dim back As Color = f.bk_color
+        answer()
+        raise(New frmChooseType, "picBar_Click")
+        raise(New frmChooseType, "picBack_Click")
+        Assert.Equal(Color.Red, f.b_color)
+        Assert.Equal(back, f.bk_color)
         f.butDateT2.PerformClick()
         Assert.Equal(Now.ToShortDateString, f.txtBoxTitle2.Text)
         f.butTC1.PerformClick()

@@ -68,6 +68,13 @@ Public Class PrintAndOptionsTests
                      raise(o, "txtMrgBot_LostFocus")
                  End Sub)
         Assert.Equal("0", f._marginBottom)
+        ' Letters in a margin are dropped before the margin is read.
+        pages(f, Sub(o)
+                     o.nomessageflag = True
+                     o.txtMrgTop.Text = "abc"
+                     raise(o, "txtMrgTop_LostFocus")
+                 End Sub)
+        Assert.Equal("0", f._marginTop)
     End Sub
 
     <Fact>
