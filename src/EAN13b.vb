@@ -62,6 +62,7 @@ Public Class EAN13b
 
         calfactor = screengraph.DpiX
 
+        barpattern = Me.getpattern
         originalheight = Me.height
         originalthickness = Me.thickness
 
@@ -73,7 +74,6 @@ Public Class EAN13b
         ' The original thickness must not be zero.
         Me.height = (Me.height * Me.thickness) / originalthickness
 
-        barpattern = Me.getpattern
 
         ' The full pattern includes the supplement, so width and centring account for both.
         stbarcode = barpattern + strsuppcode

@@ -62,6 +62,7 @@ Public Class EAN8b
 
         calfactor = screengraph.DpiX
 
+        barpattern = Me.getpattern
         originalheight = Me.height
         originalthickness = Me.thickness
 
@@ -73,7 +74,6 @@ Public Class EAN8b
         ' thickness must not be zero.
         Me.height = (Me.height * Me.thickness) / originalthickness
 
-        barpattern = Me.getpattern
 
         stbarcode = barpattern + strsuppcode
 

@@ -68,11 +68,11 @@ Public Class postnet
         Dim textsize As SizeF
         Dim temptextsize As Size
         Dim tempthickness As Integer = thickness
+        newpattern = getpattern()
         ' Example: thickness 2 at 96 screen DPI and bardpi 300 gives 2*300/96 = 6.25, stored
         ' as 6. height is then scaled by the actual ratio 6/2, so 50 becomes 150.
         thickness = thickness * (frmMain.bardpi / tempdpi)
         height = height * thickness / tempthickness
-        newpattern = getpattern()
         textsize = myGraphics.MeasureString(caption, captionfont)
         textsize.Width = textsize.Width * frmMain.bardpi / tempdpi
         textsize.Height = textsize.Height * frmMain.bardpi / tempdpi

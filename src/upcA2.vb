@@ -77,6 +77,7 @@ Public Class upcA2
         g = Graphics.FromHwnd(frmMain.Handle)
         scale = CType(g.DpiX, Integer)
 
+        msg = CType(getpattern(), String)
         Dim origheight As Integer = height
         Dim origthickness As Integer = thickness
 
@@ -86,7 +87,6 @@ Public Class upcA2
         height = CType((height * thickness) / origthickness, Integer)
 
 
-        msg = CType(getpattern(), String)
         codewithsupp = msg + supppattern
 
         ' Screen measurements are converted to bitmap pixels by bardpi / screen DPI.

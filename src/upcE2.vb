@@ -78,6 +78,8 @@ Public Class upcE2
         g = Graphics.FromHwnd(frmMain.Handle)
         scale = CType(g.DpiX, Integer)
 
+        ' The pattern has one character per module, and only "1" draws a bar.
+        msg = CType(getpattern(), String)
         Dim origheight As Integer = height
         Dim origthickness As Integer = thickness
 
@@ -87,8 +89,6 @@ Public Class upcE2
         thickness = CType(thickness * (frmMain.bardpi / scale), Integer)
         height = CType((height * thickness) / origthickness, Integer)
 
-        ' The pattern has one character per module, and only "1" draws a bar.
-        msg = CType(getpattern(), String)
         codewithsupp = msg + supppattern
 
         captionSize = g.MeasureString(caption, captionfont)

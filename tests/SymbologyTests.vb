@@ -155,10 +155,12 @@ Public Class SymbologyTests
         Assert.InRange(dark.First - (bm.Width - 1 - dark.Last), -8, 8)
         ' A code getpattern cannot encode leaves the sizes unscaled for the next drawing.
         main().bardpi *= 2
-        b = make("EAN13", "400638133393")
-        Assert.ThrowsAny(Of Exception)(Function() b.drawcode)
-        Assert.Equal(40, b.height)
-        Assert.Equal(1, b.thickness)
+        For Each t In {"EAN13:400638133393", "EAN13 Style 2:400638133393", "EAN8 Style 2:9638507", "Postnet:12A45"}
+            b = make(t.Split(":")(0), t.Split(":")(1))
+            Assert.ThrowsAny(Of Exception)(Function() b.drawcode)
+            Assert.Equal(40, b.height)
+            Assert.Equal(1, b.thickness)
+        Next
         main().bardpi /= 2
     End Sub
 
