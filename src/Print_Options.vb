@@ -150,7 +150,7 @@ Public Class Print_Options
 
         ' The preview draws from the page corner, so the printer's hard margins are taken as zero
         ' there. For a real print they come from the printer chosen for prtDoc in the print
-        ' dialog.
+        ' dialog, which po takes over.
         If previewonlyflag = False Then
             po.PaperSize = New Drawing.Printing.PaperSize("Custom", CDec(txtPgWidth.Text) * 100, CDec(txtPgHeight.Text) * 100)
             po.Margins.Top = CDec(txtMrgTop.Text) * 100
@@ -158,10 +158,11 @@ Public Class Print_Options
             po.Margins.Left = CDec(txtMrgLef.Text) * 100
             po.Margins.Right = CDec(txtMrgRig.Text) * 100
 
-            maxtop = CInt(prtDoc.PrinterSettings.DefaultPageSettings.PrintableArea.Top)
-            maxbottom = CInt(prtDoc.PrinterSettings.DefaultPageSettings.PrintableArea.Bottom)
-            maxleft = CInt(prtDoc.PrinterSettings.DefaultPageSettings.PrintableArea.Left)
-            maxright = CInt(prtDoc.PrinterSettings.DefaultPageSettings.PrintableArea.Right)
+            po.PrinterSettings = prtDoc.PrinterSettings
+            maxtop = CInt(po.PrinterSettings.DefaultPageSettings.PrintableArea.Top)
+            maxbottom = CInt(po.PrinterSettings.DefaultPageSettings.PrintableArea.Bottom)
+            maxleft = CInt(po.PrinterSettings.DefaultPageSettings.PrintableArea.Left)
+            maxright = CInt(po.PrinterSettings.DefaultPageSettings.PrintableArea.Right)
         Else
 
             maxtop = 0
