@@ -793,7 +793,6 @@ Public Class code93ext
         Dim flag As Integer = 0
         Dim o As Integer = 0
         Dim tabel2(0 To 88, 0 To 2) As String
-        Dim tempstring As String
 
         tabel(0, 0) = "0"
         tabel(0, 1) = "101001101101"
@@ -1199,7 +1198,6 @@ Public Class code93ext
                 For j = 0 To (tabel2.Length / 3) - 1 Step 1
                     If tabel2(j, 0) = Mid(code, Len(code) + 1 - i, 1) Then
                         k = 0
-                        k = 0
                         Do
                             ' The letter from column 2 is looked up in tabel to get its value, 10
                             ' to 35.
@@ -1214,10 +1212,9 @@ Public Class code93ext
                         ' weight and the shift to its left takes the next one. Example "a": A
                         ' gives 10*1 and the shift gives 46*2, so 102 Mod 47 = 8 and C is "8".
                         o = o Mod 20 + 1
-                        tempstring = tabel2(j, 1)
                         ' The marker from column 1 chooses the shift value 43 to 46, counted at
                         ' the already advanced weight.
-                        Select Case tempstring
+                        Select Case tabel2(j, 1)
 
                             Case Is = Convert.ToChar(193).ToString
                                 result += (43 * o)
@@ -1273,7 +1270,6 @@ Public Class code93ext
                 For j = 0 To (tabel2.Length / 3) - 1 Step 1
                     If tabel2(j, 0) = Mid(code, Len(code) + 1 - i, 1) Then
                         k = 0
-                        k = 0
                         Do
                             If tabel2(j, 2) = tabel(k, 0) Then
                                 weight += (k * o)
@@ -1282,8 +1278,7 @@ Public Class code93ext
                             k += 1
                         Loop Until k > 46
                         o = o Mod 15 + 1
-                        tempstring = tabel2(j, 1)
-                        Select Case tempstring
+                        Select Case tabel2(j, 1)
                             Case Is = Convert.ToChar(193).ToString
                                 weight += (43 * o)
                             Case Is = Convert.ToChar(194).ToString

@@ -17,7 +17,6 @@ Public Class EAN13b
         Dim codecount As Integer          'counter
         Dim Bcode As Bitmap               'bitmap object to draw
         Dim graph As Graphics             'the surface to draw
-        Dim graphicstate As Drawing2D.GraphicsState 'graphic state
         Dim stbarcode As String 'starting barcode pattern
         Dim csize As Size
         Dim strsuppcode As String          'supplemental code
@@ -167,7 +166,6 @@ Public Class EAN13b
         Bcode.SetResolution(frmMain.bardpi, frmMain.bardpi)
 
         graph = Graphics.FromImage(Bcode)
-        graphicstate = graph.Save()
 
         Dim brush As New SolidBrush(Me.backgroundcolor)    'indicate the background (brush not draw a thing)
 

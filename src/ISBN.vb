@@ -8,7 +8,6 @@ Public Class ISBN
     Public Overrides Sub getcheckdigit()
         Dim checksum As Integer = 0
         Dim count As Integer = 0
-        Dim temp As Integer = 0
         checksum = 0
         'Add in up digits
         If Len(code) = 12 Then

@@ -9,11 +9,9 @@ Public Class codabar
         ' these 18 zeros.
         Dim pattern As String = "000000000"
         Dim k As Integer
-        Dim j As String
 
         For k = 1 To Len(code)
-            j = Mid(code, k, 1)
-            Select Case j
+            Select Case Mid(code, k, 1)
                 Case "0"
                     pattern = pattern & "101010011"
                 Case "1"

@@ -125,8 +125,6 @@ Public Class Print_Options
         Handles prtDoc.PrintPage
 
         Dim col As Integer = 0
-        Dim row As Integer = 0
-        Dim counter As Integer = 0
 
         Dim leftmarg As Integer = prtDoc.DefaultPageSettings.Margins.Left
         Dim topmarg As Integer = prtDoc.DefaultPageSettings.Margins.Top
@@ -179,13 +177,9 @@ Public Class Print_Options
 
         Dim x As Integer = 0
         Dim y As Integer = 0
-        Dim x2 As Integer = 0
-        Dim o As Integer = 0
         Dim barcodeprint As Boolean = False
         Dim xx As Integer = 0
         Dim i As Integer = 0
-        Dim original_x As Integer = 0
-        Dim original_y As Integer = 0
 
 
         ' The Graphics origin is the corner of the printable area, so the hard margin is
@@ -228,7 +222,6 @@ Public Class Print_Options
         barcodeprint = False
         xx = 0
         Dim b As New barcode
-        Dim exceedflag As Integer = 0
         Dim resumeflag As Boolean = False
 
 
@@ -404,10 +397,7 @@ Public Class Print_Options
 
 
                 Case "Print Page(s) of Current Bar Code"
-                    Dim iii As Integer = 1
-                    Dim jjj As Integer = 0
-                    Dim kkk As Integer = 0
-                    Dim plist As Integer() = {}
+                    Dim row As Integer = 1
                     Dim pcd As Bitmap
                     pcd = frmMain.currentupc.drawcode
                     currentY = topmarg
@@ -415,7 +405,7 @@ Public Class Print_Options
 
                     ' Fills every cell of the rows-by-columns grid with the same bitmap.
                     ' HasMorePages is not set, so exactly one page is produced.
-                    For iii = 1 To numvert
+                    For row = 1 To numvert
                         currentX = leftmarg
                         currentXR = lblwidth + leftmarg
 
@@ -836,11 +826,9 @@ Public Class Print_Options
     ''' </summary>
     Private Sub butWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butWord.Click
 
-        Dim p As Integer = 0
         Dim wa As Microsoft.Office.Interop.Word.Application
         Dim wd As Microsoft.Office.Interop.Word.Document
         Dim xla As Microsoft.Office.Interop.Excel.Application
-        Dim xrng As Microsoft.Office.Interop.Excel.Range = Nothing
 
         Dim ss As String
 
@@ -855,7 +843,7 @@ Public Class Print_Options
         If System.IO.Directory.Exists(ss) Then
             'Exists
         Else
-            Dim folder As System.IO.DirectoryInfo = System.IO.Directory.CreateDirectory(ss)
+            System.IO.Directory.CreateDirectory(ss)
         End If
 
         ss = ss & "\_tempExcel.xlsx"

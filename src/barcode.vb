@@ -267,7 +267,6 @@ Public Class barcode
         Dim endpoint As Point
         Dim bitmap1 As Bitmap
         Dim graphic As Graphics
-        Dim saved As System.Drawing.Drawing2D.GraphicsState
         Dim graphics1 As Graphics
         Dim loop1 As Integer
         Dim curdpi As Integer
@@ -360,7 +359,6 @@ Public Class barcode
         ' its printed size equal to its on-screen design size.
         bitmap1.SetResolution(frmMain.bardpi, frmMain.bardpi)
         graphic = Graphics.FromImage(bitmap1)
-        saved = graphic.Save()
         Dim sbrush1 As New SolidBrush(backgroundcolor)
         graphic.FillRectangle(sbrush1, 0, 0, barsize.Width, barsize.Height)
         titlerectangle1 = New RectangleF(0, 0, barsize.Width, barsize.Height)
@@ -494,10 +492,8 @@ Public Class EAN13
 
     Public Overrides Sub getcheckdigit()
         Dim loop1 As Integer
-        Dim code1 As Integer
         Dim total As Integer
         loop1 = 0
-        code1 = 0
         total = 0
         ' Runs only on exactly 12 digits. A code that already has its check digit is left alone,
         ' so repeated calls append it only once.
@@ -529,7 +525,7 @@ Public Class EAN13
     ''' Expects all 13 digits. The local code holds the modules, and Me.code holds the digits.
     ''' </summary>
     Public Overrides Function getpattern()
-        Dim total, confirm As Integer
+        Dim total As Integer
         Dim ptlot(), ptlot2(), ptlot3() As String
         Dim code As String = "000000000101"
         Dim firstdigit() As String
@@ -539,7 +535,6 @@ Public Class EAN13
         ptlot3 = {"1110010", "1100110", "1101100", "1000010", "1011100", "1001110", "1010000", "1000100", "1001000", "1110100"}
         firstdigit = {"OOOOOO", "OOEOEE", "OOEEOE", "OOEEEO", "OEOOEE", "OEEOOE", "OEEEOO", "OEOEOE", "OEOEEO", "OEEOEO"}
         total = 0
-        confirm = 0
         loop1 = 2
         ' The first digit is not drawn as bars. Instead it picks, from firstdigit, which of ptlot
         ' and ptlot2 encodes each of digits 2 to 7.

@@ -12,11 +12,6 @@ Public Class code11
         Dim count As Integer = 0
         Dim total2 As Integer = 0
 
-        Dim startstop As String = "00000000001011001"
-        Dim code11() As String = {"101011", "1101011", "1001011", "1100101", "1011011", "1101101", _
-                                  "1001101", "1010011", "1101001", "110101"}
-        Dim marker As String = "101101"
-
         For count = 1 To Len(code)
             If Mid(code, Len(code) + 1 - count, 1) = "-" Then
                 total = total + (10 * ((count - 1) Mod 10 + 1))
@@ -47,9 +42,7 @@ Public Class code11
     End Sub
 
     Public Overrides Function getpattern()
-        Dim total As Integer = 0
         Dim count As Integer = 0
-        Dim total2 As Integer = 0
 
         ' Nine quiet-zone zeros and then the start character. Every character is followed by a
         ' "0" gap. A hyphen uses marker, and any other non-digit makes CInt throw.

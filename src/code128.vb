@@ -44,10 +44,6 @@ Inherits UPCGenerator1._5.barcode
             -1, -1, -1, -1, -1, -1, -1, -1, -1, -1,
             -1, -1, -1, -1, -1, -1, -1, -1,
             95, 96, 97, 98, 99, 100, 101, 102, 103, 104, 105, 106}
-        Dim fblset As String
-        Dim fk As String = ""
-        Dim check As Integer = 0
-        Dim tblset As String = ""
         Dim i As Integer = 0
         Dim runningtotal As Integer = 1
         Dim currentset As String = ""
@@ -234,11 +230,8 @@ Inherits UPCGenerator1._5.barcode
             -1, -1, -1, -1, -1, -1, -1, -1,
             95, 96, 97, 98, 99, 100, 101, 102, 103, 104, 105, 106}
         Dim pattern As String = ""
-        Dim fk As String
-        Dim check As Integer = 0
         ' Leading quiet zone of 9 spaces.
         Dim fullpattern As String = "000000000"
-        Dim i As Integer = 0
         Dim t As Integer = 0
         Dim currentset As String = ""
         ' preval makes the first pass emit only the start symbol already held in tfvalue.
@@ -249,8 +242,6 @@ Inherits UPCGenerator1._5.barcode
         ' tfvalue is reused, first for the start value and then for each switch or data value to
         ' draw.
         tfvalue = values(Asc(Mid(code, 1, 1)))
-
-        Dim commonweight As Integer = 0
 
         If tfvalue <> -1 Then
             currentset = "A"
@@ -317,8 +308,6 @@ Inherits UPCGenerator1._5.barcode
                             ' Skips the second digit of the pair.
                             t += 1
                     End Select
-
-                    check += 1
                 End If
 
             Else
@@ -556,10 +545,8 @@ Inherits UPCGenerator1._5.barcode
             'loop through the pattern
             For j = 1 To Len(pattern)
 
-                fk = Mid(pattern, j, 1)
-
                 ' Characters other than "b" and "s" add no module.
-                Select Case fk
+                Select Case Mid(pattern, j, 1)
                     Case "b"
 
                         fullpattern += "1"

@@ -238,14 +238,12 @@ Public Class code128A
 
         Dim thevbbars As String
         thevbbars = ""
-        Dim vbbarscounter, breaks, breakposition As Integer
+        Dim vbbarscounter As Integer
         Dim returnstring As String
-        breaks = 0
         ' Nine blank modules are followed by the 11-module start pattern. The check sum's starting
         ' value of 103 must stay consistent with this start pattern.
         returnstring = "00000000011010000100"
         vbbarscounter = 0
-        breakposition = 0
         vbbars = 0
         For vbbarscounter = 1 To code.Length
             ' The code string is expected to already hold the check character, because this loop

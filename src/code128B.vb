@@ -22,12 +22,10 @@ Public Class code128B
             -1, -1, -1, -1, -1, -1, -1, -1, -1, -1, -1, -1, -1, -1, -1, -1, -1, _
             95, 96, 97, 98, 99, 100, 101, 102, 103, 104, 105, 106}
         Dim tempstring As String = ""
-        Dim runningtotal = 0
         Dim looper = 0
         ' Nine light quiet-zone modules, then the same 11 modules as symbol value 104 below, which
         ' is the start symbol.
         Dim finalbinary As String = "00000000011010010000"
-        Dim start As Integer = 0
         Dim tempdigit As Integer = 0
         Dim loop2 As Integer = 0
 

@@ -22,11 +22,10 @@ Public Class code39
         Return pattern
     End Function
     Public Overrides Function getpattern()
-        Dim i, j, k As Integer
+        Dim i As Integer
         ' Nine 0 modules form the leading quiet zone; the trailing zone matches.
         Dim encoded_symbol As String = "000000000"
         i = 0
-        j = 0
         encoded_symbol += getcpattern("*") + "0"
         For i = 1 To Len(code)
             encoded_symbol += getcpattern(Mid(code, i, 1))

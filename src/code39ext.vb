@@ -1289,7 +1289,6 @@ Public Class code39ext
         encoding(87, 1) = "+Z"
         encoding(88, 0) = Convert.ToChar(127).ToString()
         encoding(88, 1) = "%T"
-        Dim DOUBLE_MEANING As String(,) = encoding
 
         Dim a2 As Integer = 0
         Dim b2 As Integer = 0
@@ -1303,9 +1302,9 @@ Public Class code39ext
         ' Only characters not found among the single symbols get the pair lookup; with no match in
         ' either table both digits stay -1.
         If digit2 < 0 Then
-            For a2 = 0 To DOUBLE_MEANING.Length \ 2 - 1
-                If character = DOUBLE_MEANING(a2, 0) Then
-                    tempstring = DOUBLE_MEANING(a2, 1)
+            For a2 = 0 To encoding.Length \ 2 - 1
+                If character = encoding(a2, 0) Then
+                    tempstring = encoding(a2, 1)
                     ' Both halves of the pair are looked up in the same pass over CODE39. Each
                     ' character appears there once, so at most one row matches each half.
                     For b2 = 0 To CODE39.Length \ 2 - 1
@@ -1330,11 +1329,10 @@ Public Class code39ext
     ''' getcheckdigit has already appended it to code.
     ''' </summary>
     Public Overrides Function getpattern()
-        Dim i, j As Integer
+        Dim i As Integer
         ' Nine space modules form the leading quiet zone; the same nine close the pattern.
         Dim pattern As String = "000000000" 'start x
         i = 0 'start increment
-        j = 0
         ' Start symbol, then the one-module gap before the first data character.
         pattern += getcpattern("*") + "0"
         ' Mid is 1-based, so i runs from 1 to Len(code); with an empty code the loop is skipped
@@ -1357,7 +1355,6 @@ Public Class code39ext
     Public Overrides Sub getcheckdigit()
         Dim Sum As Integer = 0
         Dim j As Integer = 1
-        Dim k As Integer = 1
         Dim digitpair(1) As Integer
         For j = 1 To Len(code)
             digitpair = thedigits(Mid(code, j, 1))

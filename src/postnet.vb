@@ -101,8 +101,6 @@ Public Class postnet
         Dim lastPoint As Point
         Dim currentPoint As Point
         myGraph1 = System.Drawing.Graphics.FromImage(bitBarCode)
-        Dim myGraphicsState As Drawing2D.GraphicsState
-        myGraphicsState = myGraph1.Save()
         Dim count As Integer
         Dim backgroundbrush As SolidBrush = New SolidBrush(backgroundcolor)
         myGraph1.FillRectangle(backgroundbrush, 0, 0, Imgsize.Width, Imgsize.Height)

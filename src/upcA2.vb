@@ -1,7 +1,3 @@
-Imports System.Drawing.Drawing2D
-
-Imports System.Drawing.Printing
-
 ''' <summary>
 ''' Draws a UPC-A symbol with an optional 2- or 5-digit supplement, the first and last digits
 ''' outside the bars, and title and caption lines.
@@ -24,11 +20,8 @@ Public Class upcA2
 
         Dim coordinates As Point
 
-        Dim line As Point
         Dim linestart As Point
-        Dim lineend As Point
 
-        Dim saveState As GraphicsState
         Dim stringFormat As StringFormat
         Dim rectF As RectangleF
         Dim its5digit As Boolean
@@ -41,7 +34,7 @@ Public Class upcA2
         Dim codeFont As Font
         Dim codeFont1 As Font
 
-        Dim bmp, copy, flipped As Bitmap
+        Dim bmp As Bitmap
 
         Dim textRectangle, textRectangle2 As Rectangle
 
@@ -158,7 +151,6 @@ Public Class upcA2
 
         g.Dispose()
         g = Graphics.FromImage(bmp)
-        saveState = g.Save()
 
         Dim backgroundBrush As New SolidBrush(backgroundcolor)
         g.FillRectangle(backgroundBrush, 0, 0, newSize.Width, CInt(newSize.Height))

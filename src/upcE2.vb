@@ -1,6 +1,3 @@
-Imports System.Drawing.Drawing2D
-
-Imports System.Drawing.Printing
 ''' <summary>
 ''' Draws a UPC-E symbol with an optional 2- or 5-digit supplement on the right, the leading and
 ''' trailing digits outside the bars, and title and caption lines.
@@ -24,11 +21,8 @@ Public Class upcE2
 
         Dim coordinates As Point
 
-        Dim line As Point
         Dim linestart As Point
-        Dim lineend As Point
 
-        Dim saveState As GraphicsState
         Dim stringFormat As StringFormat
         Dim rectF As RectangleF
 
@@ -40,7 +34,7 @@ Public Class upcE2
         Dim codeFont As Font = New Font("Courier", 7.5)
         Dim codeFont1 As Font = New Font(codeFont.Name, CType(codeFont.Size - 0.5, Single))
 
-        Dim bmp, copy As Bitmap
+        Dim bmp As Bitmap
 
         Dim textRectangle2 As Rectangle
 
@@ -163,7 +157,6 @@ Public Class upcE2
 
         g.Dispose()
         g = Graphics.FromImage(bmp)
-        saveState = g.Save()
 
         Dim backgroundBrush As New SolidBrush(backgroundcolor)
         g.FillRectangle(backgroundBrush, 0, 0, newSize.Width, CInt(newSize.Height))
