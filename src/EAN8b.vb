@@ -9,8 +9,8 @@ Public Class EAN8b
         Dim barpattern As String = ""   'the main pattern of bar code
         Dim font, calffont As Font      'font families for captions and numbers and calculate font
         Dim tempsize As SizeF       'temp save the size of the character array
-        Dim Z As SizeF    'temp varible
-        Dim Z2 As SizeF                        'temp varible
+        Dim captionsize As SizeF    'size of the first caption line
+        Dim captionsize2 As SizeF                        'size of the second caption line
         Dim startpoint, endpoint As Point 'point varibles (contains x,y coordinates)
         Dim sformat As StringFormat       'string format
         Dim rectf As RectangleF           'rectangle float
@@ -20,24 +20,24 @@ Public Class EAN8b
         Dim stbarcode As String 'starting barcode pattern
         Dim csize As Size
         Dim strsuppcode As String          'supplemental code
-        Dim er As System.Drawing.Rectangle
+        Dim leftdigits As System.Drawing.Rectangle
         Dim calfactor As Integer           'factor to calculate dpi
-        Dim decodedChar As String  'first char of the code to print
-        Dim decodedCharw As Integer
+        Dim leadingdigit As String  'first char of the code to print
+        Dim leadingdigitwidth As Integer
         Dim screengraph As Graphics
         Dim originalheight, originalthickness As Integer
         Dim supp2 As supp2
         Dim supp5 As supp5
-        Dim originsize, originsize2 As SizeF
-        Dim ysupp, temps As Integer
+        Dim titlesize, titlesize2 As SizeF
+        Dim guardx, texty As Integer
         Dim rectfstarttitle As RectangleF
-        Dim rl As Rectangle
+        Dim rightdigits As Rectangle
 
         font = New Font("Courier", 7.5)
         calffont = New Font(font.Name, font.Size - 0.5)
 
-        decodedChar = ""
-        decodedCharw = 0
+        leadingdigit = ""
+        leadingdigitwidth = 0
         strsuppcode = ""
         stbarcode = ""
 
@@ -79,81 +79,81 @@ Public Class EAN8b
         'we need to calculate the width and height before draw the actual image
         'so we  need to calculate the size of the characters of the caption
 
-        Z = screengraph.MeasureString(caption, captionfont)
-        Z2 = screengraph.MeasureString(caption2, captionfont)
+        captionsize = screengraph.MeasureString(caption, captionfont)
+        captionsize2 = screengraph.MeasureString(caption2, captionfont)
 
-        Z2.Width = (Z2.Width * frmMain.bardpi) / calfactor
-        Z2.Height = (Z2.Height * frmMain.bardpi) / calfactor
+        captionsize2.Width = (captionsize2.Width * frmMain.bardpi) / calfactor
+        captionsize2.Height = (captionsize2.Height * frmMain.bardpi) / calfactor
 
-        Z.Width = (Z.Width * frmMain.bardpi) / calfactor
-        Z.Height = (Z.Height * frmMain.bardpi) / calfactor
+        captionsize.Width = (captionsize.Width * frmMain.bardpi) / calfactor
+        captionsize.Height = (captionsize.Height * frmMain.bardpi) / calfactor
 
         'the actuall size of the image will be larger than calculated
         'so to be sure to draw in bitmap array without cut the draw we need to increase the size
 
         'varibles for the size of titles on screen
-        originsize = screengraph.MeasureString(title, titlefont)
-        originsize2 = screengraph.MeasureString(title2, titlefont)
+        titlesize = screengraph.MeasureString(title, titlefont)
+        titlesize2 = screengraph.MeasureString(title2, titlefont)
 
-        originsize.Width = (originsize.Width * frmMain.bardpi) / calfactor
-        originsize2.Width = (originsize2.Width * frmMain.bardpi) / calfactor
+        titlesize.Width = (titlesize.Width * frmMain.bardpi) / calfactor
+        titlesize2.Width = (titlesize2.Width * frmMain.bardpi) / calfactor
 
-        originsize2.Height = (originsize2.Height * frmMain.bardpi) / calfactor
-        originsize.Height = (originsize.Height * frmMain.bardpi) / calfactor
+        titlesize2.Height = (titlesize2.Height * frmMain.bardpi) / calfactor
+        titlesize.Height = (titlesize.Height * frmMain.bardpi) / calfactor
         '................................................................................
 
         tempsize = screengraph.MeasureString(Me.code, font)
         tempsize.Width = (tempsize.Width * frmMain.bardpi) / calfactor
         tempsize.Height = (tempsize.Height * frmMain.bardpi) / calfactor
 
-        decodedChar = Mid(Me.code, 1, 1)
+        leadingdigit = Mid(Me.code, 1, 1)
 
-        decodedCharw = (screengraph.MeasureString(decodedChar, calffont).Width * frmMain.bardpi) / calfactor
+        leadingdigitwidth = (screengraph.MeasureString(leadingdigit, calffont).Width * frmMain.bardpi) / calfactor
 
         csize.Height = Me.height
 
         If Me.captionon Then
-            csize.Height += Z.Height
-            csize.Height += Z2.Height
+            csize.Height += captionsize.Height
+            csize.Height += captionsize2.Height
 
         End If
 
         If Me.titleon Then
-            csize.Height += originsize.Height
-            csize.Height += originsize2.Height
+            csize.Height += titlesize.Height
+            csize.Height += titlesize2.Height
         End If
 
         ' The base width counts the main pattern and the supplement modules.
         csize.Width = Me.thickness * Len(stbarcode)
 
-        If originsize.Width > csize.Width And Me.titleon Then
-            csize.Width = originsize.Width + 1
+        If titlesize.Width > csize.Width And Me.titleon Then
+            csize.Width = titlesize.Width + 1
 
         End If
 
-        If originsize2.Width > csize.Width And Me.titleon Then
-            csize.Width = originsize2.Width + 1
+        If titlesize2.Width > csize.Width And Me.titleon Then
+            csize.Width = titlesize2.Width + 1
         End If
 
-        If Z.Width > csize.Width And Me.captionon Then
-            csize.Width = Z.Width + 1
+        If captionsize.Width > csize.Width And Me.captionon Then
+            csize.Width = captionsize.Width + 1
 
         End If
 
-        If Z2.Width > csize.Width And Me.captionon Then
-            csize.Width = Z2.Width
+        If captionsize2.Width > csize.Width And Me.captionon Then
+            csize.Width = captionsize2.Width
         End If
 
-        ' ysupp is the reference x for the digit blocks: 9 modules right of where the centred full
+        ' guardx is the reference x for the digit blocks: 9 modules right of where the centred full
         ' pattern would start. For example, width 200, 80 modules and thickness 2 give (200 - 160)
         ' / 2 + 18 = 38.
-        ysupp = (csize.Width - (Len(stbarcode) * thickness)) / 2 + thickness * 9
+        guardx = (csize.Width - (Len(stbarcode) * thickness)) / 2 + thickness * 9
 
         ' The first digit is measured and can widen the image on both sides, although this method
         ' never draws it separately.
-        If decodedCharw > ysupp Then
-            csize.Width += 2 * (decodedCharw - ysupp)
-            ysupp = decodedCharw
+        If leadingdigitwidth > guardx Then
+            csize.Width += 2 * (leadingdigitwidth - guardx)
+            guardx = leadingdigitwidth
 
         End If
 
@@ -189,14 +189,14 @@ Public Class EAN8b
               New SolidBrush(Me.titlecolor), rectf, sformat)
 
             ' The second title starts directly below the measured height of the first.
-            rectfstarttitle = New RectangleF(0, originsize.Height, csize.Width, csize.Height - originsize.Height)
+            rectfstarttitle = New RectangleF(0, titlesize.Height, csize.Width, csize.Height - titlesize.Height)
 
             graph.DrawString(Me.title2, Me.titlefont, _
                    New SolidBrush(Me.titlecolor), rectfstarttitle, sformat)
         End If
 
-        ' temps becomes the y of the caption and digit row: bar height plus titles.
-        temps = Me.height
+        ' texty becomes the y of the caption and digit row: bar height plus titles.
+        texty = Me.height
 
         If Me.captionon Then
 
@@ -212,34 +212,34 @@ Public Class EAN8b
 
 
             If Me.titleon Then
-                temps += originsize.Height
-                temps += originsize2.Height
+                texty += titlesize.Height
+                texty += titlesize2.Height
             End If
 
             ' Captions start half a digit height below the bar bottoms.
-            temps += (tempsize.Height / 2)
+            texty += (tempsize.Height / 2)
 
             graph.DrawString(Me.caption, Me.captionfont, _
-               New SolidBrush(Me.captioncolor), New RectangleF(0, temps, csize.Width, csize.Height), sformat)
+               New SolidBrush(Me.captioncolor), New RectangleF(0, texty, csize.Width, csize.Height), sformat)
 
             graph.DrawString(caption2, Me.captionfont, _
-               New SolidBrush(Me.captioncolor), New RectangleF(0, temps + Z.Height, csize.Width, csize.Height), sformat)
+               New SolidBrush(Me.captioncolor), New RectangleF(0, texty + captionsize.Height, csize.Width, csize.Height), sformat)
 
         Else
 
             If Me.titleon Then
-                temps += originsize.Height
-                temps += originsize2.Height
+                texty += titlesize.Height
+                texty += titlesize2.Height
             End If
 
         End If
 
-        ' Both branches leave temps at the bar bottom minus half a digit height, so the digits
+        ' Both branches leave texty at the bar bottom minus half a digit height, so the digits
         ' overlap the bar ends the same way either way.
         If Me.captionon Then
-            temps -= tempsize.Height
+            texty -= tempsize.Height
         Else
-            temps -= tempsize.Height / 2
+            texty -= tempsize.Height / 2
 
         End If
 
@@ -254,8 +254,8 @@ Public Class EAN8b
         End If
 
         If Me.titleon Then   'if print header then start the bars below the titles
-            startpoint.Y = originsize.Height  'the height of titles label will be the height of the originalsize
-            startpoint.Y += originsize2.Height  'the height of titles label will be the height of the originalsize
+            startpoint.Y = titlesize.Height  'the height of titles label will be the height of the originalsize
+            startpoint.Y += titlesize2.Height  'the height of titles label will be the height of the originalsize
         End If
 
 
@@ -281,16 +281,16 @@ Public Class EAN8b
 
 
 
-        Dim rrto As Rectangle
+        Dim supprect As Rectangle
         ' The supplement digits go in a box that starts where the main bars end, 9 modules
         ' narrower than the supplement pattern.
-        rrto = New Rectangle(startpoint.X, _
+        supprect = New Rectangle(startpoint.X, _
           startpoint.Y, (Len(strsuppcode) - 9) * Me.thickness, graph.MeasureString(strsuppcode, font).Height)
 
 
         sformat.Alignment = StringAlignment.Center
 
-        graph.DrawString(Me.scode, font, New SolidBrush(Me.barcolor), rrto, sformat)
+        graph.DrawString(Me.scode, font, New SolidBrush(Me.barcolor), supprect, sformat)
 
         If Len(Me.scode) > 0 Then
 
@@ -324,18 +324,18 @@ Public Class EAN8b
         End If
 
         'drawstring for bloques
-        er = New Rectangle(ysupp + 3 * Me.thickness, temps, Me.thickness * 28, tempsize.Height)
-        rl = New Rectangle(ysupp + 35 * Me.thickness, temps, Me.thickness * 28, tempsize.Height)
+        leftdigits = New Rectangle(guardx + 3 * Me.thickness, texty, Me.thickness * 28, tempsize.Height)
+        rightdigits = New Rectangle(guardx + 35 * Me.thickness, texty, Me.thickness * 28, tempsize.Height)
         sformat.Alignment = StringAlignment.Center
 
 
         ' Background fill cuts the bar ends under each block so the digits are readable.
-        graph.FillRectangle(New SolidBrush(backgroundcolor), er)
-        graph.FillRectangle(New SolidBrush(backgroundcolor), rl)
+        graph.FillRectangle(New SolidBrush(backgroundcolor), leftdigits)
+        graph.FillRectangle(New SolidBrush(backgroundcolor), rightdigits)
 
-        graph.DrawString(Mid(code, 1, 4), font, New SolidBrush(Me.barcolor), er, sformat)
+        graph.DrawString(Mid(code, 1, 4), font, New SolidBrush(Me.barcolor), leftdigits, sformat)
         ' Mid returns only the characters that exist, so an 8-digit code yields digits 5-8 here.
-        graph.DrawString(Mid(code, 5, 8), font, New SolidBrush(Me.barcolor), rl, sformat)
+        graph.DrawString(Mid(code, 5, 8), font, New SolidBrush(Me.barcolor), rightdigits, sformat)
 
         'end of bloques
 

@@ -117,9 +117,9 @@ Public Class code128C
     Public Overrides Function getpattern()
 
         ' Nine zeros of quiet zone, then the start pattern, which matches table entry 105.
-        Dim stringmember As String = "00000000011010011100"
-        Dim letterdigit As String
-        Dim sixteenbitletter As Integer
+        Dim fullpattern As String = "00000000011010011100"
+        Dim symbolpattern As String
+        Dim symbolvalue As Integer
         Dim i As Integer
 
 
@@ -130,222 +130,222 @@ Public Class code128C
             ' 75 characters. A lone last character is a check of 100 to 102; a lone digit there
             ' falls outside the table, so an odd number of digits is refused.
             For i = 1 To Len(code) Step 2
-                sixteenbitletter = If(i = Len(code), Asc(Mid(code, i, 1)) - 100, Mid(code, i, 2))
-                Select Case sixteenbitletter
+                symbolvalue = If(i = Len(code), Asc(Mid(code, i, 1)) - 100, Mid(code, i, 2))
+                Select Case symbolvalue
                     Case 0
-                        letterdigit = "bbsbbssbbss"
+                        symbolpattern = "bbsbbssbbss"
                     Case 1
-                        letterdigit = "bbssbbsbbss"
+                        symbolpattern = "bbssbbsbbss"
                     Case 2
-                        letterdigit = "bbssbbssbbs"
+                        symbolpattern = "bbssbbssbbs"
                     Case 3
-                        letterdigit = "bssbssbbsss"
+                        symbolpattern = "bssbssbbsss"
                     Case 4
-                        letterdigit = "bssbsssbbss"
+                        symbolpattern = "bssbsssbbss"
                     Case 5
-                        letterdigit = "bsssbssbbss"
+                        symbolpattern = "bsssbssbbss"
                     Case 6
-                        letterdigit = "bssbbssbsss"
+                        symbolpattern = "bssbbssbsss"
                     Case 7
-                        letterdigit = "bssbbsssbss"
+                        symbolpattern = "bssbbsssbss"
                     Case 8
-                        letterdigit = "bsssbbssbss"
+                        symbolpattern = "bsssbbssbss"
                     Case 9
-                        letterdigit = "bbssbssbsss"
+                        symbolpattern = "bbssbssbsss"
                     Case 10
-                        letterdigit = "bbssbsssbss"
+                        symbolpattern = "bbssbsssbss"
                     Case 11
-                        letterdigit = "bbsssbssbss"
+                        symbolpattern = "bbsssbssbss"
                     Case 12
-                        letterdigit = "bsbbssbbbss"
+                        symbolpattern = "bsbbssbbbss"
                     Case 13
-                        letterdigit = "bssbbsbbbss"
+                        symbolpattern = "bssbbsbbbss"
                     Case 14
-                        letterdigit = "bssbbssbbbs"
+                        symbolpattern = "bssbbssbbbs"
                     Case 15
-                        letterdigit = "bsbbbssbbss"
+                        symbolpattern = "bsbbbssbbss"
                     Case 16
-                        letterdigit = "bssbbbsbbss"
+                        symbolpattern = "bssbbbsbbss"
                     Case 17
-                        letterdigit = "bssbbbssbbs"
+                        symbolpattern = "bssbbbssbbs"
                     Case 18
-                        letterdigit = "bbssbbbssbs"
+                        symbolpattern = "bbssbbbssbs"
                     Case 19
-                        letterdigit = "bbssbsbbbss"
+                        symbolpattern = "bbssbsbbbss"
                     Case 20
-                        letterdigit = "bbssbssbbbs"
+                        symbolpattern = "bbssbssbbbs"
                     Case 21
-                        letterdigit = "bbsbbbssbss"
+                        symbolpattern = "bbsbbbssbss"
                     Case 22
-                        letterdigit = "bbssbbbsbss"
+                        symbolpattern = "bbssbbbsbss"
                     Case 23
-                        letterdigit = "bbbsbbsbbbs"
+                        symbolpattern = "bbbsbbsbbbs"
                     Case 24
-                        letterdigit = "bbbsbssbbss"
+                        symbolpattern = "bbbsbssbbss"
                     Case 25
-                        letterdigit = "bbbssbsbbss"
+                        symbolpattern = "bbbssbsbbss"
                     Case 26
-                        letterdigit = "bbbssbssbbs"
+                        symbolpattern = "bbbssbssbbs"
                     Case 27
-                        letterdigit = "bbbsbbssbss"
+                        symbolpattern = "bbbsbbssbss"
                     Case 28
-                        letterdigit = "bbbssbbsbss"
+                        symbolpattern = "bbbssbbsbss"
                     Case 29
-                        letterdigit = "bbbssbbssbs"
+                        symbolpattern = "bbbssbbssbs"
                     Case 30
-                        letterdigit = "bbsbbsbbsss"
+                        symbolpattern = "bbsbbsbbsss"
                     Case 31
-                        letterdigit = "bbsbbsssbbs"
+                        symbolpattern = "bbsbbsssbbs"
                     Case 32
-                        letterdigit = "bbsssbbsbbs"
+                        symbolpattern = "bbsssbbsbbs"
                     Case 33
-                        letterdigit = "bsbsssbbsss"
+                        symbolpattern = "bsbsssbbsss"
                     Case 34
-                        letterdigit = "bsssbsbbsss"
+                        symbolpattern = "bsssbsbbsss"
                     Case 35
-                        letterdigit = "bsssbsssbbs"
+                        symbolpattern = "bsssbsssbbs"
                     Case 36
-                        letterdigit = "bsbbsssbsss"
+                        symbolpattern = "bsbbsssbsss"
                     Case 37
-                        letterdigit = "bsssbbsbsss"
+                        symbolpattern = "bsssbbsbsss"
                     Case 38
-                        letterdigit = "bsssbbsssbs"
+                        symbolpattern = "bsssbbsssbs"
                     Case 39
-                        letterdigit = "bbsbsssbsss"
+                        symbolpattern = "bbsbsssbsss"
                     Case 40
-                        letterdigit = "bbsssbsbsss"
+                        symbolpattern = "bbsssbsbsss"
                     Case 41
-                        letterdigit = "bbsssbsssbs"
+                        symbolpattern = "bbsssbsssbs"
                     Case 42
-                        letterdigit = "bsbbsbbbsss"
+                        symbolpattern = "bsbbsbbbsss"
                     Case 43
-                        letterdigit = "bsbbsssbbbs"
+                        symbolpattern = "bsbbsssbbbs"
                     Case 44
-                        letterdigit = "bsssbbsbbbs"
+                        symbolpattern = "bsssbbsbbbs"
                     Case 45
-                        letterdigit = "bsbbbsbbsss"
+                        symbolpattern = "bsbbbsbbsss"
                     Case 46
-                        letterdigit = "bsbbbsssbbs"
+                        symbolpattern = "bsbbbsssbbs"
                     Case 47
-                        letterdigit = "bsssbbbsbbs"
+                        symbolpattern = "bsssbbbsbbs"
                     Case 48
-                        letterdigit = "bbbsbbbsbbs"
+                        symbolpattern = "bbbsbbbsbbs"
                     Case 49
-                        letterdigit = "bbsbsssbbbs"
+                        symbolpattern = "bbsbsssbbbs"
                     Case 50
-                        letterdigit = "bbsssbsbbbs"
+                        symbolpattern = "bbsssbsbbbs"
                     Case 51
-                        letterdigit = "bbsbbbsbsss"
+                        symbolpattern = "bbsbbbsbsss"
                     Case 52
-                        letterdigit = "bbsbbbsssbs"
+                        symbolpattern = "bbsbbbsssbs"
                     Case 53
-                        letterdigit = "bbsbbbsbbbs"
+                        symbolpattern = "bbsbbbsbbbs"
                     Case 54
-                        letterdigit = "bbbsbsbbsss"
+                        symbolpattern = "bbbsbsbbsss"
                     Case 55
-                        letterdigit = "bbbsbsssbbs"
+                        symbolpattern = "bbbsbsssbbs"
                     Case 56
-                        letterdigit = "bbbsssbsbbs"
+                        symbolpattern = "bbbsssbsbbs"
                     Case 57
-                        letterdigit = "bbbsbbsbsss"
+                        symbolpattern = "bbbsbbsbsss"
                     Case 58
-                        letterdigit = "bbbsbbsssbs"
+                        symbolpattern = "bbbsbbsssbs"
                     Case 59
-                        letterdigit = "bbbsssbbsbs"
+                        symbolpattern = "bbbsssbbsbs"
                     Case 60
-                        letterdigit = "bbbsbbbbsbs"
+                        symbolpattern = "bbbsbbbbsbs"
                     Case 61
-                        letterdigit = "bbssbssssbs"
+                        symbolpattern = "bbssbssssbs"
                     Case 62
-                        letterdigit = "bbbbsssbsbs"
+                        symbolpattern = "bbbbsssbsbs"
                     Case 63
-                        letterdigit = "bsbssbbssss"
+                        symbolpattern = "bsbssbbssss"
                     Case 64
-                        letterdigit = "bsbssssbbss"
+                        symbolpattern = "bsbssssbbss"
                     Case 65
-                        letterdigit = "bssbsbbssss"
+                        symbolpattern = "bssbsbbssss"
                     Case 66
-                        letterdigit = "bssbssssbbs"
+                        symbolpattern = "bssbssssbbs"
                     Case 67
-                        letterdigit = "bssssbsbbss"
+                        symbolpattern = "bssssbsbbss"
                     Case 68
-                        letterdigit = "bssssbssbbs"
+                        symbolpattern = "bssssbssbbs"
                     Case 69
-                        letterdigit = "bsbbssbssss"
+                        symbolpattern = "bsbbssbssss"
                     Case 70
-                        letterdigit = "bsbbssssbss"
+                        symbolpattern = "bsbbssssbss"
                     Case 71
-                        letterdigit = "bssbbsbssss"
+                        symbolpattern = "bssbbsbssss"
                     Case 72
-                        letterdigit = "bssbbssssbs"
+                        symbolpattern = "bssbbssssbs"
                     Case 73
-                        letterdigit = "bssssbbsbss"
+                        symbolpattern = "bssssbbsbss"
                     Case 74
-                        letterdigit = "bssssbbssbs"
+                        symbolpattern = "bssssbbssbs"
                     Case 75
-                        letterdigit = "bbssssbssbs"
+                        symbolpattern = "bbssssbssbs"
                     Case 76
-                        letterdigit = "bbssbsbssss"
+                        symbolpattern = "bbssbsbssss"
                     Case 77
-                        letterdigit = "bbbbsbbbsbs"
+                        symbolpattern = "bbbbsbbbsbs"
                     Case 78
-                        letterdigit = "bbssssbsbss"
+                        symbolpattern = "bbssssbsbss"
                     Case 79
-                        letterdigit = "bsssbbbbsbs"
+                        symbolpattern = "bsssbbbbsbs"
                     Case 80
-                        letterdigit = "bsbssbbbbss"
+                        symbolpattern = "bsbssbbbbss"
                     Case 81
-                        letterdigit = "bssbsbbbbss"
+                        symbolpattern = "bssbsbbbbss"
                     Case 82
-                        letterdigit = "bssbssbbbbs"
+                        symbolpattern = "bssbssbbbbs"
                     Case 83
-                        letterdigit = "bsbbbbssbss"
+                        symbolpattern = "bsbbbbssbss"
                     Case 84
-                        letterdigit = "bssbbbbsbss"
+                        symbolpattern = "bssbbbbsbss"
                     Case 85
-                        letterdigit = "bssbbbbssbs"
+                        symbolpattern = "bssbbbbssbs"
                     Case 86
-                        letterdigit = "bbbbsbssbss"
+                        symbolpattern = "bbbbsbssbss"
                     Case 87
-                        letterdigit = "bbbbssbsbss"
+                        symbolpattern = "bbbbssbsbss"
                     Case 88
-                        letterdigit = "bbbbssbssbs"
+                        symbolpattern = "bbbbssbssbs"
                     Case 89
-                        letterdigit = "bbsbbsbbbbs"
+                        symbolpattern = "bbsbbsbbbbs"
                     Case 90
-                        letterdigit = "bbsbbbbsbbs"
+                        symbolpattern = "bbsbbbbsbbs"
                     Case 91
-                        letterdigit = "bbbbsbbsbbs"
+                        symbolpattern = "bbbbsbbsbbs"
                     Case 92
-                        letterdigit = "bsbsbbbbsss"
+                        symbolpattern = "bsbsbbbbsss"
                     Case 93
-                        letterdigit = "bsbsssbbbbs"
+                        symbolpattern = "bsbsssbbbbs"
                     Case 94
-                        letterdigit = "bsssbsbbbbs"
+                        symbolpattern = "bsssbsbbbbs"
                     Case 95
-                        letterdigit = "bsbbbbsbsss"
+                        symbolpattern = "bsbbbbsbsss"
                     Case 96
-                        letterdigit = "bsbbbbsssbs"
+                        symbolpattern = "bsbbbbsssbs"
                     Case 97
-                        letterdigit = "bbbbsbsbsss"
+                        symbolpattern = "bbbbsbsbsss"
                     Case 98
-                        letterdigit = "bbbbsbsssbs"
+                        symbolpattern = "bbbbsbsssbs"
                     Case 99
-                        letterdigit = "bsbbbsbbbbs"
+                        symbolpattern = "bsbbbsbbbbs"
                     Case 100
-                        letterdigit = "bsbbbbsbbbs"
+                        symbolpattern = "bsbbbbsbbbs"
                     Case 101
-                        letterdigit = "bbbsbsbbbbs"
+                        symbolpattern = "bbbsbsbbbbs"
                     Case 102
-                        letterdigit = "bbbbsbsbbbs"
+                        symbolpattern = "bbbbsbsbbbs"
                     Case 103
-                        letterdigit = "bbsbssssbss"
+                        symbolpattern = "bbsbssssbss"
                     Case 104
-                        letterdigit = "bbsbssbssss"
+                        symbolpattern = "bbsbssbssss"
                     Case 105
-                        letterdigit = "bbsbssbbbss"
+                        symbolpattern = "bbsbssbbbss"
                     Case 106
-                        letterdigit = "bbsssbbbsbsbb"
+                        symbolpattern = "bbsssbbbsbsbb"
                     ' A pair outside 0 to 106, such as "-1", discards the whole pattern rather
                     ' than skipping one symbol.
                     Case Else
@@ -354,12 +354,12 @@ Public Class code128C
                 Dim j As Integer = 0
                 ' Only "b" and "s" produce output, so any other character in a table entry would
                 ' silently shorten the symbol.
-                For j = 1 To Len(letterdigit)
-                    Select Case Mid(letterdigit, j, 1)
+                For j = 1 To Len(symbolpattern)
+                    Select Case Mid(symbolpattern, j, 1)
                         Case "b"
-                            stringmember &= "1"
+                            fullpattern &= "1"
                         Case "s"
-                            stringmember &= "0"
+                            fullpattern &= "0"
                     End Select
                 Next
             Next
@@ -372,11 +372,11 @@ Public Class code128C
 
         ' These two appends together form the 13-module stop pattern 1100011101011 followed by
         ' nine zeros, so they must stay paired and in this order.
-        stringmember &= "11000111010"
-        stringmember &= "11000000000"
+        fullpattern &= "11000111010"
+        fullpattern &= "11000000000"
 
 
-        Return (stringmember)
+        Return (fullpattern)
     End Function
 
 End Class

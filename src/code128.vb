@@ -52,7 +52,7 @@ Inherits UPCGenerator1._5.barcode
         Try
 
             'now check whether the code column increment is in range
-            Dim tfvalue As Integer = values(Asc(Mid(code, 1, 1)))
+            Dim symbolvalue As Integer = values(Asc(Mid(code, 1, 1)))
             If code.Length > 1 Then
 
             End If
@@ -61,7 +61,7 @@ Inherits UPCGenerator1._5.barcode
 
             ' The start value 103, 104 or 105 is also the first term of the sum. A first character
             ' found in neither table leaves the set empty and the sum at 0.
-            If tfvalue <> -1 Then
+            If symbolvalue <> -1 Then
                 currentset = "A"
                 runningdb = 103
 
@@ -106,21 +106,21 @@ Inherits UPCGenerator1._5.barcode
 
                 Select Case currentset
                     Case "A"
-                        tfvalue = values(Asc(Mid(code, i, 1)))
-                        If tfvalue <> -1 Then
-                            runningdb += tfvalue * runningtotal
+                        symbolvalue = values(Asc(Mid(code, i, 1)))
+                        If symbolvalue <> -1 Then
+                            runningdb += symbolvalue * runningtotal
                         End If
                     Case "B"
-                        tfvalue = valuesb(Asc(Mid(code, i, 1)))
-                        If tfvalue <> -1 Then
-                            runningdb += tfvalue * runningtotal
+                        symbolvalue = valuesb(Asc(Mid(code, i, 1)))
+                        If symbolvalue <> -1 Then
+                            runningdb += symbolvalue * runningtotal
                         End If
                     Case "C"
 
                         ' Two digits form one value, and "07" converts to 7. i += 1 skips the
                         ' second digit so the loop resumes after the pair.
-                        tfvalue = Mid(code, i, 1) & Mid(code, i + 1, 1)
-                        runningdb += tfvalue * runningtotal
+                        symbolvalue = Mid(code, i, 1) & Mid(code, i + 1, 1)
+                        runningdb += symbolvalue * runningtotal
 
                         i += 1
                 End Select
@@ -234,27 +234,27 @@ Inherits UPCGenerator1._5.barcode
         Dim fullpattern As String = "000000000"
         Dim t As Integer = 0
         Dim currentset As String = ""
-        ' preval makes the first pass emit only the start symbol already held in tfvalue.
+        ' preval makes the first pass emit only the start symbol already held in symbolvalue.
         Dim preval As Boolean = True
 
         'declare the numerical value for the first characters
-        Dim tfvalue As Integer = 0
-        ' tfvalue is reused, first for the start value and then for each switch or data value to
+        Dim symbolvalue As Integer = 0
+        ' symbolvalue is reused, first for the start value and then for each switch or data value to
         ' draw.
-        tfvalue = values(Asc(Mid(code, 1, 1)))
+        symbolvalue = values(Asc(Mid(code, 1, 1)))
 
-        If tfvalue <> -1 Then
+        If symbolvalue <> -1 Then
             currentset = "A"
-            tfvalue = 103
+            symbolvalue = 103
 
             If testSetC(1) = True Then
                 currentset = "C"
-                tfvalue = 105
+                symbolvalue = 105
             End If
         ElseIf valuesb(Asc(Mid(code, 1, 1))) <> -1 Then
 
             currentset = "B"
-            tfvalue = 104
+            symbolvalue = 104
         End If
 
 
@@ -278,11 +278,11 @@ Inherits UPCGenerator1._5.barcode
                     'calculate the switch value
                     Select Case currentset
                         Case "A"
-                            tfvalue = 101
+                            symbolvalue = 101
                         Case "B"
-                            tfvalue = 100
+                            symbolvalue = 100
                         Case "C"
-                            tfvalue = 99
+                            symbolvalue = 99
                         ' A character neither set holds ends the pattern.
                         Case Else
                             Return Nothing
@@ -299,12 +299,12 @@ Inherits UPCGenerator1._5.barcode
                         Case "A"
                             ' Lookups are by ASCII code, so Asc must fall in 0–206 or the index
                             ' throws, and no Try surrounds this method.
-                            tfvalue = values(Asc(Mid(code, t, 1)))
+                            symbolvalue = values(Asc(Mid(code, t, 1)))
                         Case "B"
-                            tfvalue = valuesb(Asc(Mid(code, t, 1)))
+                            symbolvalue = valuesb(Asc(Mid(code, t, 1)))
                         Case "C"
 
-                            tfvalue = Mid(code, t, 1) & Mid(code, t + 1, 1)
+                            symbolvalue = Mid(code, t, 1) & Mid(code, t + 1, 1)
                             ' Skips the second digit of the pair.
                             t += 1
                     End Select
@@ -318,7 +318,7 @@ Inherits UPCGenerator1._5.barcode
             End If
             '''''''''''''''''''''''''
 
-            Select Case tfvalue
+            Select Case symbolvalue
                 Case 0
                     pattern = "bbsbbssbbss"
                 Case 1

@@ -12,7 +12,7 @@ Public Class code128A
     ''' </summary>
     Public Overrides Function getpattern()
 
-        Dim alphabet(), vbbars As Integer
+        Dim alphabet(), symbolvalue As Integer
 
         ' Indexes run 0 to 206. A character whose Asc value falls outside that range counts as
         ' -1, like an unmapped one.
@@ -236,236 +236,236 @@ Public Class code128A
         alphabet(205) = 105
         alphabet(206) = 106
 
-        Dim thevbbars As String
-        thevbbars = ""
-        Dim vbbarscounter As Integer
+        Dim symbolpattern As String
+        symbolpattern = ""
+        Dim charposition As Integer
         Dim returnstring As String
         ' Nine blank modules are followed by the 11-module start pattern. The check sum's starting
         ' value of 103 must stay consistent with this start pattern.
         returnstring = "00000000011010000100"
-        vbbarscounter = 0
-        vbbars = 0
-        For vbbarscounter = 1 To code.Length
+        charposition = 0
+        symbolvalue = 0
+        For charposition = 1 To code.Length
             ' The code string is expected to already hold the check character, because this loop
             ' encodes every character of code the same way.
-            vbbars = If(Asc(Mid(code, vbbarscounter, 1)) < 0 Or Asc(Mid(code, vbbarscounter, 1)) > 206, -1, alphabet(Asc(Mid(code, vbbarscounter, 1))))
-            Select Case vbbars
+            symbolvalue = If(Asc(Mid(code, charposition, 1)) < 0 Or Asc(Mid(code, charposition, 1)) > 206, -1, alphabet(Asc(Mid(code, charposition, 1))))
+            Select Case symbolvalue
                 ' Each symbol pattern is 11 modules, written with "b" for bar and "s" for space.
                 Case 0
-                    thevbbars = "bbsbbssbbss"
+                    symbolpattern = "bbsbbssbbss"
                 Case 1
-                    thevbbars = "bbssbbsbbss"
+                    symbolpattern = "bbssbbsbbss"
                 Case 2
-                    thevbbars = "bbssbbssbbs"
+                    symbolpattern = "bbssbbssbbs"
                 Case 3
-                    thevbbars = "bssbssbbsss"
+                    symbolpattern = "bssbssbbsss"
                 Case 4
-                    thevbbars = "bssbsssbbss"
+                    symbolpattern = "bssbsssbbss"
                 Case 5
-                    thevbbars = "bsssbssbbss"
+                    symbolpattern = "bsssbssbbss"
                 Case 6
-                    thevbbars = "bssbbssbsss"
+                    symbolpattern = "bssbbssbsss"
                 Case 7
-                    thevbbars = "bssbbsssbss"
+                    symbolpattern = "bssbbsssbss"
                 Case 8
-                    thevbbars = "bsssbbssbss"
+                    symbolpattern = "bsssbbssbss"
                 Case 9
-                    thevbbars = "bbssbssbsss"
+                    symbolpattern = "bbssbssbsss"
                 Case 10
-                    thevbbars = "bbssbsssbss"
+                    symbolpattern = "bbssbsssbss"
                 Case 11
-                    thevbbars = "bbsssbssbss"
+                    symbolpattern = "bbsssbssbss"
                 Case 12
-                    thevbbars = "bsbbssbbbss"
+                    symbolpattern = "bsbbssbbbss"
                 Case 13
-                    thevbbars = "bssbbsbbbss"
+                    symbolpattern = "bssbbsbbbss"
                 Case 14
-                    thevbbars = "bssbbssbbbs"
+                    symbolpattern = "bssbbssbbbs"
                 Case 15
-                    thevbbars = "bsbbbssbbss"
+                    symbolpattern = "bsbbbssbbss"
                 Case 16
-                    thevbbars = "bssbbbsbbss"
+                    symbolpattern = "bssbbbsbbss"
                 Case 17
-                    thevbbars = "bssbbbssbbs"
+                    symbolpattern = "bssbbbssbbs"
                 Case 18
-                    thevbbars = "bbssbbbssbs"
+                    symbolpattern = "bbssbbbssbs"
                 Case 19
-                    thevbbars = "bbssbsbbbss"
+                    symbolpattern = "bbssbsbbbss"
                 Case 20
-                    thevbbars = "bbssbssbbbs"
+                    symbolpattern = "bbssbssbbbs"
                 Case 21
-                    thevbbars = "bbsbbbssbss"
+                    symbolpattern = "bbsbbbssbss"
                 Case 22
-                    thevbbars = "bbssbbbsbss"
+                    symbolpattern = "bbssbbbsbss"
                 Case 23
-                    thevbbars = "bbbsbbsbbbs"
+                    symbolpattern = "bbbsbbsbbbs"
                 Case 24
-                    thevbbars = "bbbsbssbbss"
+                    symbolpattern = "bbbsbssbbss"
                 Case 25
-                    thevbbars = "bbbssbsbbss"
+                    symbolpattern = "bbbssbsbbss"
                 Case 26
-                    thevbbars = "bbbssbssbbs"
+                    symbolpattern = "bbbssbssbbs"
                 Case 27
-                    thevbbars = "bbbsbbssbss"
+                    symbolpattern = "bbbsbbssbss"
                 Case 28
-                    thevbbars = "bbbssbbsbss"
+                    symbolpattern = "bbbssbbsbss"
                 Case 29
-                    thevbbars = "bbbssbbssbs"
+                    symbolpattern = "bbbssbbssbs"
                 Case 30
-                    thevbbars = "bbsbbsbbsss"
+                    symbolpattern = "bbsbbsbbsss"
                 Case 31
-                    thevbbars = "bbsbbsssbbs"
+                    symbolpattern = "bbsbbsssbbs"
                 Case 32
-                    thevbbars = "bbsssbbsbbs"
+                    symbolpattern = "bbsssbbsbbs"
                 Case 33
-                    thevbbars = "bsbsssbbsss"
+                    symbolpattern = "bsbsssbbsss"
                 Case 34
-                    thevbbars = "bsssbsbbsss"
+                    symbolpattern = "bsssbsbbsss"
                 Case 35
-                    thevbbars = "bsssbsssbbs"
+                    symbolpattern = "bsssbsssbbs"
                 Case 36
-                    thevbbars = "bsbbsssbsss"
+                    symbolpattern = "bsbbsssbsss"
                 Case 37
-                    thevbbars = "bsssbbsbsss"
+                    symbolpattern = "bsssbbsbsss"
                 Case 38
-                    thevbbars = "bsssbbsssbs"
+                    symbolpattern = "bsssbbsssbs"
                 Case 39
-                    thevbbars = "bbsbsssbsss"
+                    symbolpattern = "bbsbsssbsss"
                 Case 40
-                    thevbbars = "bbsssbsbsss"
+                    symbolpattern = "bbsssbsbsss"
                 Case 41
-                    thevbbars = "bbsssbsssbs"
+                    symbolpattern = "bbsssbsssbs"
                 Case 42
-                    thevbbars = "bsbbsbbbsss"
+                    symbolpattern = "bsbbsbbbsss"
                 Case 43
-                    thevbbars = "bsbbsssbbbs"
+                    symbolpattern = "bsbbsssbbbs"
                 Case 44
-                    thevbbars = "bsssbbsbbbs"
+                    symbolpattern = "bsssbbsbbbs"
                 Case 45
-                    thevbbars = "bsbbbsbbsss"
+                    symbolpattern = "bsbbbsbbsss"
                 Case 46
-                    thevbbars = "bsbbbsssbbs"
+                    symbolpattern = "bsbbbsssbbs"
                 Case 47
-                    thevbbars = "bsssbbbsbbs"
+                    symbolpattern = "bsssbbbsbbs"
                 Case 48
-                    thevbbars = "bbbsbbbsbbs"
+                    symbolpattern = "bbbsbbbsbbs"
                 Case 49
-                    thevbbars = "bbsbsssbbbs"
+                    symbolpattern = "bbsbsssbbbs"
                 Case 50
-                    thevbbars = "bbsssbsbbbs"
+                    symbolpattern = "bbsssbsbbbs"
                 Case 51
-                    thevbbars = "bbsbbbsbsss"
+                    symbolpattern = "bbsbbbsbsss"
                 Case 52
-                    thevbbars = "bbsbbbsssbs"
+                    symbolpattern = "bbsbbbsssbs"
                 Case 53
-                    thevbbars = "bbsbbbsbbbs"
+                    symbolpattern = "bbsbbbsbbbs"
                 Case 54
-                    thevbbars = "bbbsbsbbsss"
+                    symbolpattern = "bbbsbsbbsss"
                 Case 55
-                    thevbbars = "bbbsbsssbbs"
+                    symbolpattern = "bbbsbsssbbs"
                 Case 56
-                    thevbbars = "bbbsssbsbbs"
+                    symbolpattern = "bbbsssbsbbs"
                 Case 57
-                    thevbbars = "bbbsbbsbsss"
+                    symbolpattern = "bbbsbbsbsss"
                 Case 58
-                    thevbbars = "bbbsbbsssbs"
+                    symbolpattern = "bbbsbbsssbs"
                 Case 59
-                    thevbbars = "bbbsssbbsbs"
+                    symbolpattern = "bbbsssbbsbs"
                 Case 60
-                    thevbbars = "bbbsbbbbsbs"
+                    symbolpattern = "bbbsbbbbsbs"
                 Case 61
-                    thevbbars = "bbssbssssbs"
+                    symbolpattern = "bbssbssssbs"
                 Case 62
-                    thevbbars = "bbbbsssbsbs"
+                    symbolpattern = "bbbbsssbsbs"
                 Case 63
-                    thevbbars = "bsbssbbssss"
+                    symbolpattern = "bsbssbbssss"
                 Case 64
-                    thevbbars = "bsbssssbbss"
+                    symbolpattern = "bsbssssbbss"
                 Case 65
-                    thevbbars = "bssbsbbssss"
+                    symbolpattern = "bssbsbbssss"
                 Case 66
-                    thevbbars = "bssbssssbbs"
+                    symbolpattern = "bssbssssbbs"
                 Case 67
-                    thevbbars = "bssssbsbbss"
+                    symbolpattern = "bssssbsbbss"
                 Case 68
-                    thevbbars = "bssssbssbbs"
+                    symbolpattern = "bssssbssbbs"
                 Case 69
-                    thevbbars = "bsbbssbssss"
+                    symbolpattern = "bsbbssbssss"
                 Case 70
-                    thevbbars = "bsbbssssbss"
+                    symbolpattern = "bsbbssssbss"
                 Case 71
-                    thevbbars = "bssbbsbssss"
+                    symbolpattern = "bssbbsbssss"
                 Case 72
-                    thevbbars = "bssbbssssbs"
+                    symbolpattern = "bssbbssssbs"
                 Case 73
-                    thevbbars = "bssssbbsbss"
+                    symbolpattern = "bssssbbsbss"
                 Case 74
-                    thevbbars = "bssssbbssbs"
+                    symbolpattern = "bssssbbssbs"
                 Case 75
-                    thevbbars = "bbssssbssbs"
+                    symbolpattern = "bbssssbssbs"
                 Case 76
-                    thevbbars = "bbssbsbssss"
+                    symbolpattern = "bbssbsbssss"
                 Case 77
-                    thevbbars = "bbbbsbbbsbs"
+                    symbolpattern = "bbbbsbbbsbs"
                 Case 78
-                    thevbbars = "bbssssbsbss"
+                    symbolpattern = "bbssssbsbss"
                 Case 79
-                    thevbbars = "bsssbbbbsbs"
+                    symbolpattern = "bsssbbbbsbs"
                 Case 80
-                    thevbbars = "bsbssbbbbss"
+                    symbolpattern = "bsbssbbbbss"
                 Case 81
-                    thevbbars = "bssbsbbbbss"
+                    symbolpattern = "bssbsbbbbss"
                 Case 82
-                    thevbbars = "bssbssbbbbs"
+                    symbolpattern = "bssbssbbbbs"
                 Case 83
-                    thevbbars = "bsbbbbssbss"
+                    symbolpattern = "bsbbbbssbss"
                 Case 84
-                    thevbbars = "bssbbbbsbss"
+                    symbolpattern = "bssbbbbsbss"
                 Case 85
-                    thevbbars = "bssbbbbssbs"
+                    symbolpattern = "bssbbbbssbs"
                 Case 86
-                    thevbbars = "bbbbsbssbss"
+                    symbolpattern = "bbbbsbssbss"
                 Case 87
-                    thevbbars = "bbbbssbsbss"
+                    symbolpattern = "bbbbssbsbss"
                 Case 88
-                    thevbbars = "bbbbssbssbs"
+                    symbolpattern = "bbbbssbssbs"
                 Case 89
-                    thevbbars = "bbsbbsbbbbs"
+                    symbolpattern = "bbsbbsbbbbs"
                 Case 90
-                    thevbbars = "bbsbbbbsbbs"
+                    symbolpattern = "bbsbbbbsbbs"
                 Case 91
-                    thevbbars = "bbbbsbbsbbs"
+                    symbolpattern = "bbbbsbbsbbs"
                 Case 92
-                    thevbbars = "bsbsbbbbsss"
+                    symbolpattern = "bsbsbbbbsss"
                 Case 93
-                    thevbbars = "bsbsssbbbbs"
+                    symbolpattern = "bsbsssbbbbs"
                 Case 94
-                    thevbbars = "bsssbsbbbbs"
+                    symbolpattern = "bsssbsbbbbs"
                 Case 95
-                    thevbbars = "bsbbbbsbsss"
+                    symbolpattern = "bsbbbbsbsss"
                 Case 96
-                    thevbbars = "bsbbbbsssbs"
+                    symbolpattern = "bsbbbbsssbs"
                 Case 97
-                    thevbbars = "bbbbsbsbsss"
+                    symbolpattern = "bbbbsbsbsss"
                 Case 98
-                    thevbbars = "bbbbsbsssbs"
+                    symbolpattern = "bbbbsbsssbs"
                 Case 99
-                    thevbbars = "bsbbbsbbbbs"
+                    symbolpattern = "bsbbbsbbbbs"
                 Case 100
-                    thevbbars = "bsbbbbsbbbs"
+                    symbolpattern = "bsbbbbsbbbs"
                 Case 101
-                    thevbbars = "bbbsbsbbbbs"
+                    symbolpattern = "bbbsbsbbbbs"
                 Case 102
-                    thevbbars = "bbbbsbsbbbs"
+                    symbolpattern = "bbbbsbsbbbs"
                 Case 103
-                    thevbbars = "bbsbssssbss"
+                    symbolpattern = "bbsbssssbss"
                 Case 104
-                    thevbbars = "bbsbssbssss"
+                    symbolpattern = "bbsbssbssss"
                 Case 105
-                    thevbbars = "bbsbssbbbss"
+                    symbolpattern = "bbsbssbbbss"
                 ' Only this pattern is 13 modules long; every other one is 11.
                 Case 106
-                    thevbbars = "bbsssbbbsbsbb"
+                    symbolpattern = "bbsssbbbsbsbb"
                 ' Values of -1 (Asc 96 to 194) have no set A symbol, so the whole barcode is
                 ' abandoned instead of being encoded partly.
                 Case Else
@@ -476,8 +476,8 @@ Public Class code128A
             position = 0
             ' Characters other than "b" and "s" add no module, so a typo in a pattern silently
             ' shortens the output.
-            For position = 1 To Len(thevbbars)
-                Select Case Mid(thevbbars, position, 1)
+            For position = 1 To Len(symbolpattern)
+                Select Case Mid(symbolpattern, position, 1)
                     Case "b"
                         returnstring = returnstring & "1"
                     Case "s"
@@ -502,11 +502,11 @@ Public Class code128A
         'find originalmodulus 103 of sum and look for resulting char in codeset. The character is the
         'check character.
 
-        Dim alphabet(), char_10, vbbarscounter, sum, checksum_value As Integer
+        Dim alphabet(), symbolvalue, weight, sum, checksum_value As Integer
         Dim charposition As Integer
         ' Weights are 1-based positions in code, so the first character counts once, the second
         ' twice, and so on.
-        vbbarscounter = 1
+        weight = 1
 
         ' This table must match the one in getpattern entry for entry, or the check character will
         ' not agree with the bars drawn.
@@ -725,13 +725,13 @@ Public Class code128A
         ' The sum starts at 103, the start character's value, with weight 1 as Code 128 requires.
         sum = 103
         For charposition = 1 To code.Length
-            char_10 = If(Asc(Mid(code, charposition, 1)) < 0 Or Asc(Mid(code, charposition, 1)) > 206, -1, alphabet(Asc(Mid(code, charposition, 1))))
+            symbolvalue = If(Asc(Mid(code, charposition, 1)) < 0 Or Asc(Mid(code, charposition, 1)) > 206, -1, alphabet(Asc(Mid(code, charposition, 1))))
             ' A character with no set A value adds nothing, but its position still advances the
             ' weight for later characters. getpattern returns Nothing for such input in any case.
-            If Not (char_10 = -1) Then
-                sum = sum + char_10 * vbbarscounter
+            If Not (symbolvalue = -1) Then
+                sum = sum + symbolvalue * weight
             End If
-            vbbarscounter = vbbarscounter + 1
+            weight = weight + 1
         Next
         ' Example: for code "A", sum = 103 + 33 * 1 = 136, and 136 Mod 103 = 33. That maps to
         ' Chr(65), so code becomes "AA". For empty code, sum is 103, the result is 0, and a space
