@@ -689,7 +689,7 @@ Public Class upcE
     ''' is not drawn; it only sets parity.
     ''' </summary>
     Public Overrides Function getpattern()
-        Dim confirm As String
+        Dim parity As String
         Dim firstdigit() As String
         Dim ptlot(), ptlot2(), ptlot3() As String
         Dim code As String = "000000000101"
@@ -701,26 +701,26 @@ Public Class upcE
         ptlot2 = {"0001101", "0011001", "0010011", "0111101", "0100011", "0110001", "0101111", "0111011", "0110111", "0001011"}
 
         ptlot3 = {"0100111", "0110011", "0011011", "0100001", "0011101", "0111001", "0000101", "0010001", "0001001", "0010111"}
-        confirm = ""
+        parity = ""
         Try
             ' Number system 1 takes parity from ptlot and number system 0 from firstdigit. Both
             ' tables are indexed by digit 8.
             If Val(Mid(Me.code, 1, 1)) = 1 Then
-                confirm = ptlot(Val(Mid(Me.code, 8, 1)))
+                parity = ptlot(Val(Mid(Me.code, 8, 1)))
             ElseIf Val(Mid(Me.code, 1, 1)) = 0 Then
-                confirm = firstdigit(Val(Mid(Me.code, 8, 1)))
+                parity = firstdigit(Val(Mid(Me.code, 8, 1)))
             Else
                 MsgBox("UPC-E must have 8 digits, starting with a zero or one.")
             End If
-            ' E selects ptlot3 and O selects ptlot2. With any other first digit, confirm stays
+            ' E selects ptlot3 and O selects ptlot2. With any other first digit, parity stays
             ' empty and no digit modules are added.
             For loop1 = 2 To 7
-                If Mid(confirm, loop1 - 1, 1) = "E" Then
+                If Mid(parity, loop1 - 1, 1) = "E" Then
                     code = code + ptlot3(Val(Mid(Me.code, loop1, 1)))
 
 
                 End If
-                If Mid(confirm, loop1 - 1, 1) = "O" Then
+                If Mid(parity, loop1 - 1, 1) = "O" Then
                     code = code + ptlot2(Val(Mid(Me.code, loop1, 1)))
                 End If
             Next loop1

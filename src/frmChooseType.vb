@@ -34,7 +34,7 @@ Public Class frmChooseType
 
     End Sub
 
-    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstChoose.SelectedIndexChanged
+    Private Sub lstChoose_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstChoose.SelectedIndexChanged
         
         frmMain.comboboxType.SelectedItem = lstChoose.SelectedItem
         ' OK stays disabled until a type is picked; Load clears the selection for that reason.

@@ -62,7 +62,7 @@ Public Class frmMain
         b.code = Trim(code)
         b.scode = If(supptypes.Contains(type), supp, "")
         b.barQty = qty
-        setstyle(b)
+        applystyle(b)
         Dim bm As Bitmap
         Try
             ' A check digit routine throws on a character its sum cannot read.
@@ -89,7 +89,7 @@ Public Class frmMain
     ''' <summary>
     ''' Sets the look of b from the inputs, the way Print_Options sets a list entry's.
     ''' </summary>
-    Private Sub setstyle(ByVal b As barcode)
+    Private Sub applystyle(ByVal b As barcode)
         b.backgroundcolor = bk_color
         b.barcolor = b_color
         b.height = numHeight.Value
@@ -155,7 +155,7 @@ Public Class frmMain
             chkCaption.CheckedChanged, radTitLeft.CheckedChanged, radTitCent.CheckedChanged, radTitRight.CheckedChanged, radCapLeft.CheckedChanged, _
             radCapCent.CheckedChanged, radCapRight.CheckedChanged, numHeight.ValueChanged, numWidth.ValueChanged, comboboxRotation.SelectedIndexChanged
         If currentupc Is Nothing Then Exit Sub
-        setstyle(currentupc)
+        applystyle(currentupc)
         PictureBox1.Image = currentupc.drawcode
     End Sub
 

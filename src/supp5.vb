@@ -4,9 +4,9 @@ Public Class supp5
     Public Function getsupppattern()
         Dim total As Integer = 0
         Dim count As Integer = 0
-        Dim even() As String = {"0001101", "0011001", "0010011", "0111101", "0100011", _
+        Dim oddparity() As String = {"0001101", "0011001", "0010011", "0111101", "0100011", _
                                 "0110001", "0101111", "0111011", "0110111", "0001011"}
-        Dim uneven() As String = {"0100111", "0110011", "0011011", "0100001", "0011101", _
+        Dim evenparity() As String = {"0100111", "0110011", "0011011", "0100001", "0011101", _
                                   "0111001", "0000101", "0010001", "0001001", "0010111"}
         ' "1011" is the add-on start guard.
         Dim valuepattern As String = "1011"
@@ -24,9 +24,9 @@ Public Class supp5
         total = total Mod 10
         For count = 1 To 5 Step 1
             If Mid((patterns(total)), count, 1) = "E" Then
-                valuepattern = valuepattern & uneven(CInt(Mid(scode, count, 1)))
+                valuepattern = valuepattern & evenparity(CInt(Mid(scode, count, 1)))
             ElseIf Mid(patterns(total), count, 1) = "O" Then
-                valuepattern = valuepattern & even(CInt(Mid(scode, count, 1)))
+                valuepattern = valuepattern & oddparity(CInt(Mid(scode, count, 1)))
             End If
             ' The "01" separator goes between characters, with none after the fifth. This
             ' method reads scode, not code.
