@@ -576,7 +576,7 @@ Public Class Print_Options
     ''' it shows a message and returns -1.
     ''' </summary>
     Private Function checkforzero()
-        If CDec(txtPgHeight.Text) < 0.25 Or CDec(txtPgWidth.Text < 0.25) Or CDec(txtlblheight.Text) < 0.1 Or CDec(txtlblwidth.Text) < 0.1 Or CDec(txtVertSpacing.Text) < 1 Or CDec(txtHorizSpacing.Text) < 1 Then
+        If CDec(txtPgHeight.Text) < 0.25 Or CDec(txtPgWidth.Text) < 0.25 Or CDec(txtlblheight.Text) < 0.1 Or CDec(txtlblwidth.Text) < 0.1 Or CDec(txtVertSpacing.Text) < 1 Or CDec(txtHorizSpacing.Text) < 1 Then
             MsgBox("Either the label or page size isn't big enough.  Please change your settings and try again." & vbNewLine & _
                     "If you aren't printing on a label, still enter a label size big enough to fit your barcode, number of rows=1, and number of columns=1, and just put in a sheet of paper.")
             Return -1

@@ -110,7 +110,7 @@ Public Class upcA2
         ' This is the room the first digit needs to the left of the bars.
         fromleft = CType(g.MeasureString(digit0, codeFont1).Width * frmMain.bardpi / scale, Integer)
 
-        newSize.Height = CType(height, Integer)
+        newSize.Height = height
 
         If captionon Then
             newSize.Height = CType(newSize.Height + captionSize.Height, Integer)
@@ -144,7 +144,7 @@ Public Class upcA2
         ' make room for bottom quiet
         newSize.Height = CType(newSize.Height + codeSize.Height / 2, Integer)
 
-        bmp = New Bitmap(newSize.Width, CType(newSize.Height, Integer))
+        bmp = New Bitmap(newSize.Width, newSize.Height)
 
         ' The image DPI is set so the computed pixel sizes print at the intended physical size.
         bmp.SetResolution(frmMain.bardpi, frmMain.bardpi)
@@ -173,7 +173,7 @@ Public Class upcA2
             End If
 
             g.DrawString(title, titlefont, New SolidBrush(titlecolor), rectF, stringFormat)
-            Dim rectF2 As New RectangleF(0, titleSize.Height, CSng(newSize.Width), CSng(CType(newSize.Height, Single) - titleSize.Height))
+            Dim rectF2 As New RectangleF(0, titleSize.Height, newSize.Width, newSize.Height - titleSize.Height)
             g.DrawString(title2, titlefont, New SolidBrush(titlecolor), rectF2, stringFormat)
         End If
 
@@ -199,11 +199,11 @@ Public Class upcA2
             ' get vertical center coordinate and start just before it
             fromtop = CType(fromtop + (codeSize.Height / 2), Integer)
 
-            g.DrawString(caption, captionfont, New SolidBrush(captioncolor), New RectangleF(0, fromtop, newSize.Width, CType(newSize.Height, Single)), stringFormat)
+            g.DrawString(caption, captionfont, New SolidBrush(captioncolor), New RectangleF(0, fromtop, newSize.Width, newSize.Height), stringFormat)
             ' fromtop advances here, so the adjustment after this block must subtract a caption
             ' line as well.
             fromtop = CType(fromtop + captionSize.Height, Integer)
-            g.DrawString(caption2, captionfont, New SolidBrush(captioncolor), New RectangleF(0, fromtop, newSize.Width, CType(newSize.Height, Single)), stringFormat)
+            g.DrawString(caption2, captionfont, New SolidBrush(captioncolor), New RectangleF(0, fromtop, newSize.Width, newSize.Height), stringFormat)
 
         Else
             If titleon Then
@@ -248,7 +248,7 @@ Public Class upcA2
 
             ' Any character other than "0" or "1" throws here. Each bar is a pen stroke thickness
             ' wide, centered on X.
-            If CType(Mid(CStr(msg), i, 1), Double) = 1 Then
+            If CType(Mid(msg, i, 1), Double) = 1 Then
                 linestart.X = coordinates.X
                 linestart.Y = coordinates.Y + height
 
@@ -274,7 +274,7 @@ Public Class upcA2
 
             For i = 1 To Len(supppattern)
 
-                If CType(Mid(CStr(supppattern), i, 1), Double) = 1 Then
+                If CType(Mid(supppattern, i, 1), Double) = 1 Then
                     linestart.X = coordinates.X
                     linestart.Y = CType(coordinates.Y + height - g.MeasureString(scode, codeFont).Height, Integer)
 
@@ -334,7 +334,7 @@ Public Class upcA2
         thickness = origthickness
 
         If frmMain.chkresize Then
-            bmp = CType(frmMain.resizebmp(frmMain.resizew, frmMain.resizeh, bmp), Bitmap)
+            bmp = frmMain.resizebmp(frmMain.resizew, frmMain.resizeh, bmp)
         End If
         Return bmp
 

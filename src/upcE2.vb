@@ -114,7 +114,7 @@ Public Class upcE2
         fromleft = CType(g.MeasureString(digit0, codeFont1).Width * frmMain.bardpi / scale, Integer)
 
 
-        newSize.Height = CType(height, Integer)
+        newSize.Height = height
 
         If captionon Then
             newSize.Height = CType(newSize.Height + captionSize.Height, Integer)
@@ -149,7 +149,7 @@ Public Class upcE2
         ' make room for bottom quiet
         newSize.Height = CType(newSize.Height + codeSize.Height / 2, Integer)
 
-        bmp = New Bitmap(newSize.Width, CType(newSize.Height, Integer))
+        bmp = New Bitmap(newSize.Width, newSize.Height)
 
         ' The image DPI is set so the pixel sizes computed above print at the intended physical
         ' size.
@@ -179,7 +179,7 @@ Public Class upcE2
 
             g.DrawString(title, titlefont, New SolidBrush(titlecolor), rectF, stringFormat)
             ' The second title line starts one title-line height lower.
-            Dim rectF2 As New RectangleF(0, titleSize.Height, CSng(newSize.Width), CSng(CType(newSize.Height, Single) - titleSize.Height))
+            Dim rectF2 As New RectangleF(0, titleSize.Height, newSize.Width, newSize.Height - titleSize.Height)
             g.DrawString(title2, titlefont, New SolidBrush(titlecolor), rectF2, stringFormat)
         End If
 
@@ -209,8 +209,8 @@ Public Class upcE2
 
             ' The first caption line starts half a code-text height below the bars, just under the
             ' digits.
-            g.DrawString(caption, captionfont, New SolidBrush(captioncolor), New RectangleF(0, fromtop, newSize.Width, CType(newSize.Height, Single)), stringFormat)
-            g.DrawString(caption2, captionfont, New SolidBrush(captioncolor), New RectangleF(0, fromtop + captionSize.Height, newSize.Width, CType(newSize.Height, Single)), stringFormat)
+            g.DrawString(caption, captionfont, New SolidBrush(captioncolor), New RectangleF(0, fromtop, newSize.Width, newSize.Height), stringFormat)
+            g.DrawString(caption2, captionfont, New SolidBrush(captioncolor), New RectangleF(0, fromtop + captionSize.Height, newSize.Width, newSize.Height), stringFormat)
         Else
             If titleon Then
                 fromtop = CType(fromtop + titleSize.Height, Integer)
@@ -255,7 +255,7 @@ Public Class upcE2
 
             ' Any character other than "0" or "1" throws in this conversion. Each bar is a pen
             ' stroke thickness wide, centered on X.
-            If CType(Mid(CStr(msg), i, 1), Double) = 1 Then
+            If CType(Mid(msg, i, 1), Double) = 1 Then
                 linestart.X = coordinates.X
                 linestart.Y = coordinates.Y + height
 
@@ -282,7 +282,7 @@ Public Class upcE2
 
             For i = 1 To Len(supppattern)
 
-                If CType(Mid(CStr(supppattern), i, 1), Double) = 1 Then
+                If CType(Mid(supppattern, i, 1), Double) = 1 Then
                     linestart.X = coordinates.X
                     linestart.Y = CType(coordinates.Y + height - g.MeasureString(scode, codeFont).Height, Integer)
 
@@ -321,7 +321,7 @@ Public Class upcE2
         thickness = origthickness
 
         If frmMain.chkresize Then
-            bmp = CType(frmMain.resizebmp(frmMain.resizew, frmMain.resizeh, bmp), Bitmap)
+            bmp = frmMain.resizebmp(frmMain.resizew, frmMain.resizeh, bmp)
         End If
         Return bmp
 
