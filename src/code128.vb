@@ -51,12 +51,7 @@ Inherits UPCGenerator1._5.barcode
         'just for catching weird bugs
         Try
 
-            'now check whether the code column increment is in range
             Dim symbolvalue As Integer = values(Asc(Mid(code, 1, 1)))
-            If code.Length > 1 Then
-
-            End If
-
             Dim runningdb As Integer = 0
 
             ' The start value 103, 104 or 105 is also the first term of the sum. A first character
