@@ -429,13 +429,14 @@ Public Class barcode
         If Len(scode) > 0 Then
             ' Add-on bars start lower by the height of the add-on digits in the small font, scaled
             ' to bardpi. Their bottom still lines up with the main bars.
-            cursor.Y += graphics1.MeasureString(scode, titlefont2).Height * frmMain.bardpi / curdpi
+            Dim suppdigitheight As Single = graphics1.MeasureString(scode, titlefont2).Height * frmMain.bardpi / curdpi
+            cursor.Y += suppdigitheight
 
 
             For loop1 = 1 To Len(newcode)
                 If Mid(newcode, loop1, 1) = 1 Then
                     endpoint.X = cursor.X
-                    endpoint.Y = cursor.Y + height - graphics1.MeasureString(scode, titlefont2).Height * frmMain.bardpi / curdpi
+                    endpoint.Y = cursor.Y + height - suppdigitheight
                     graphic.drawline(New Pen(barcolor, thickness), cursor, endpoint)
                 End If
                 cursor.X = cursor.X + thickness
