@@ -482,6 +482,13 @@ Public Class barcode
         rotateimage = bmp1
     End Function
     ''' <summary>
+    ''' The value that table, indexed by Asc, holds for character c, or -1 when Asc(c) lies outside
+    ''' the table.
+    ''' </summary>
+    Protected Shared Function tablevalue(ByVal table() As Integer, ByVal c As String) As Integer
+        Return If(Asc(c) < 0 Or Asc(c) > UBound(table), -1, table(Asc(c)))
+    End Function
+    ''' <summary>
     ''' Subclasses append the check digit to code. The base version leaves code unchanged.
     ''' </summary>
     Public Overridable Sub getcheckdigit()

@@ -248,7 +248,7 @@ Public Class code128A
         For charposition = 1 To code.Length
             ' The code string is expected to already hold the check character, because this loop
             ' encodes every character of code the same way.
-            symbolvalue = If(Asc(Mid(code, charposition, 1)) < 0 Or Asc(Mid(code, charposition, 1)) > 206, -1, alphabet(Asc(Mid(code, charposition, 1))))
+            symbolvalue = tablevalue(alphabet, Mid(code, charposition, 1))
             Select Case symbolvalue
                 ' Each symbol pattern is 11 modules, written with "b" for bar and "s" for space.
                 Case 0
@@ -725,7 +725,7 @@ Public Class code128A
         ' The sum starts at 103, the start character's value, with weight 1 as Code 128 requires.
         sum = 103
         For charposition = 1 To code.Length
-            symbolvalue = If(Asc(Mid(code, charposition, 1)) < 0 Or Asc(Mid(code, charposition, 1)) > 206, -1, alphabet(Asc(Mid(code, charposition, 1))))
+            symbolvalue = tablevalue(alphabet, Mid(code, charposition, 1))
             ' A character with no set A value adds nothing, but its position still advances the
             ' weight for later characters. getpattern returns Nothing for such input in any case.
             If Not (symbolvalue = -1) Then

@@ -33,7 +33,7 @@ Public Class code128B
         ' plus its check character gives 20 + 22 + 22 = 64.
         For looper = 1 To code.Length
             ' An empty code skips this loop and yields only the start, stop and quiet zones.
-            tempdigit = If(Asc(Mid(code, looper, 1)) < 0 Or Asc(Mid(code, looper, 1)) > 206, -1, valuetable(Asc(Mid(code, looper, 1))))
+            tempdigit = tablevalue(valuetable, Mid(code, looper, 1))
             Select Case tempdigit
                 Case 0
                     tempstring = "bbsbbssbbss"
@@ -295,7 +295,7 @@ Public Class code128B
         Dim checkdigit As Integer
 
         For looper = 1 To code.Length
-            tempint = If(Asc(Mid(code, looper, 1)) < 0 Or Asc(Mid(code, looper, 1)) > 206, -1, valuetable(Asc(Mid(code, looper, 1))))
+            tempint = tablevalue(valuetable, Mid(code, looper, 1))
             ' An unmapped character adds nothing but still uses up a weight, so later characters
             ' keep their positional weights.
             If tempint <> -1 Then
